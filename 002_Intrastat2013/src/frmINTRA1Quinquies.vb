@@ -436,11 +436,11 @@ Errore_Gestione:
             End If
         Else
             MsgBox("Dati insufficienti per fare il controllo del codice iva.", MsgBoxStyle.Exclamation, "Controllo Partita IVA Europeo")
-            ' If both fields have text, focus ends on the VAT code.
-            If Trim(txtDato6.Text) <> "" Then
+            ' If both fields are empty, focus ends on the VAT code.
+            If Trim(txtDato6.Text) = "" Then
                 txtDato6.Focus()
             End If
-            If Trim(txtDato7.Text) <> "" Then
+            If Trim(txtDato7.Text) = "" Then
                 txtDato7.Focus()
             End If
         End If

@@ -511,8 +511,8 @@ vbErrorHandler:
         Else
 
             MsgBox("Dati insufficienti per fare il controllo del codice iva.", MsgBoxStyle.Exclamation, "Controllo Partita IVA Europeo")
-            If Not Trim(txtDato2.Text) = "" Then txtDato2.Focus()
-            If Not Trim(txtDato3.Text) = "" Then txtDato3.Focus()
+            If Trim(txtDato2.Text) = "" Then txtDato2.Focus()
+            If Trim(txtDato3.Text) = "" Then txtDato3.Focus()
 
         End If
 

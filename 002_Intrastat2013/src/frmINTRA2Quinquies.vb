@@ -413,10 +413,10 @@ PROC_ERR:
             End If
         Else
             MsgBox("Dati insufficienti per fare il controllo del codice iva.", vbExclamation, "Controllo Partita IVA Europeo")
-            If Trim(txtDato6.Text) <> "" Then
+            If Trim(txtDato6.Text) = "" Then
                 txtDato6.Focus()
             End If
-            If Trim(txtDato7.Text) <> "" Then
+            If Trim(txtDato7.Text) = "" Then
                 txtDato7.Focus()
             End If
         End If

@@ -493,8 +493,8 @@ Public Class frmINTRA1Bis
 
         If txtDato11.Enabled Then
             If (cmbTipoCompilazione.Text = "Mensile solo dati statistici maggiore 20 milioni di euro") Then
-                If Trim(txtDato11.Text) = "Modo Trasp." Then
-                    MsgBox("Campo 'Cond. Cons.' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
+                If Trim(txtDato11.Text) = "" Or Trim(txtDato11.Text) = "0" Then
+                    MsgBox("Campo 'Modo Trasp.' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                     txtDato11.Focus()
                     ControllaDati = False
                     Exit Function
