@@ -532,6 +532,48 @@ Nonvero:
         FmtSQLPar = Par
     End Function
 
+    Public Sub RiempiDataTable(ByVal Rs As ADODB.Recordset, ByVal ds As DataSet, ByVal NomeTabella As String)
+        'COPIA LE RIGHE DI UN RECORDSET APERTO NELLA TABELLA NomeTabella DEL DATASET (CREANDOLA CON LE SUE COLONNE SE MANCA)
+        Dim Tabella As DataTable = ds.Tables(NomeTabella)
+        Dim Riga As DataRow
+        Dim i As Integer
+        If Tabella Is Nothing Then Tabella = ds.Tables.Add(NomeTabella)
+        For i = 0 To Rs.Fields.Count - 1
+            If Not Tabella.Columns.Contains(Rs.Fields(i).Name) Then
+                Select Case Rs.Fields(i).Type
+                    Case ADODB.DataTypeEnum.adInteger : Tabella.Columns.Add(Rs.Fields(i).Name, GetType(Integer))
+                    Case ADODB.DataTypeEnum.adDouble : Tabella.Columns.Add(Rs.Fields(i).Name, GetType(Double))
+                    Case ADODB.DataTypeEnum.adBoolean : Tabella.Columns.Add(Rs.Fields(i).Name, GetType(Boolean))
+                    Case ADODB.DataTypeEnum.adDate : Tabella.Columns.Add(Rs.Fields(i).Name, GetType(Date))
+                    Case Else : Tabella.Columns.Add(Rs.Fields(i).Name, GetType(String))
+                End Select
+            End If
+        Next
+        Do While Not Rs.EOF
+            Riga = Tabella.NewRow
+            For i = 0 To Rs.Fields.Count - 1
+                Riga(Rs.Fields(i).Name) = Rs.Fields(i).Value
+            Next
+            Tabella.Rows.Add(Riga)
+            Rs.MoveNext()
+        Loop
+        Tabella.AcceptChanges()
+    End Sub
+
+    Public Sub CreateSchemaFile(ByVal Cartella As String, ByVal NomeFile As String, ByVal NumeroColonne As Integer)
+        'SCRIVE LO schema.ini CHE DESCRIVE IL FILE CSV COPIATO AL DRIVER DI TESTO: SEPARATORE ';', NESSUNA INTESTAZIONE, NumeroColonne COLONNE DI TESTO
+        Dim i As Integer
+        Using Schema As New StreamWriter(Cartella & "schema.ini", False)
+            Schema.WriteLine("[" & NomeFile & "]")
+            Schema.WriteLine("Format=Delimited(;)")
+            Schema.WriteLine("ColNameHeader=False")
+            Schema.WriteLine("CharacterSet=65001")
+            For i = 1 To NumeroColonne
+                Schema.WriteLine("Col" & i & "=F" & i & " Text")
+            Next
+        End Using
+    End Sub
+
     Public Sub GestioneERRORE(ByVal NomeForm As String)
         Dim ii As Integer
         ii = Err.Number

@@ -227,6 +227,8 @@ Partial Public Class frmModello
                                                                 "Mensile solo dati statistici minore 20 milioni di euro", _
                                                                 "Mensile solo dati statistici maggiore 20 milioni di euro"})
         End If
+
+        CaricaModello()
         Exit Sub
 
 L1:
@@ -234,6 +236,76 @@ L1:
         ' Any error is reported and execution resumes at the next statement, so a failed step
         ' never stops the rest of the load.
         Resume Next
+    End Sub
+
+    ''' <summary>
+    ''' Reads the cover fields that Load leaves out for an existing model, fills the four section
+    ''' DataSets with the rows of the model in lblID (none for a new model: empty tables with their
+    ''' columns), binds the grids to them and shows each section's row count and total.
+    ''' </summary>
+    Private Sub CaricaModello()
+        Dim Rs As New Recordset
+        Dim Cmd As ADODB.Command
+        Dim IdModello As Integer = CInt(Val(lblID.Text))
+        Dim Sezioni() As String = {"BIS", "TER", "QUATER", "QUINQUIES"}
+        Dim Importi() As String = {"C04AMMONTAREEURO", "C08AMMONTAREEURO", "C04AMMONTAREEURO", "C08AMMONTAREEURO"}
+        Dim Dati() As DataSet = {dsBis, dsTer, dsQuater, dsQuiquies}
+        Dim Griglie() As Janus.Windows.GridEX.GridEX = {rptcListaBis, rptcListaTer, rptcListaQuater, rptcListaQuinquies}
+        Dim NomeTabella As String
+        Dim Totale As Long
+        Dim i As Integer
+
+        If lblID.Text <> "" Then
+            Cmd = New ADODB.Command
+            Cmd.ActiveConnection = Base
+            Cmd.CommandText = "SELECT * FROM M_INTRA_FRONTESPIZIO WHERE ID = ?"
+            Cmd.Parameters.Append(Cmd.CreateParameter("ID", DataTypeEnum.adInteger, ParameterDirectionEnum.adParamInput, 0, IdModello))
+            Rs.Open(Cmd, , CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockReadOnly)
+            If Not Rs.EOF Then
+                If Rs.Fields("PERIODICITA").Value = "M" Then
+                    optPeriodo1.Checked = True
+                    optPeriodo2.Checked = False
+                    udMese.Text = Rs.Fields("PERIODO").Value
+                Else
+                    optPeriodo2.Checked = True
+                    optPeriodo1.Checked = False
+                    udTrimestre.Text = CInt(Rs.Fields("PERIODO").Value)
+                End If
+                optTrim1.Checked = (Rs.Fields("CONTENUTOELENCHI").Value = "8")
+                optTrim2.Checked = (Rs.Fields("CONTENUTOELENCHI").Value = "9")
+                chkBarrareSeNoPrecMod.Checked = (Rs.Fields("CASIPARTICOLARI").Value = "7" Or Rs.Fields("CASIPARTICOLARI").Value = "9")
+                chkCessazione.Checked = (Rs.Fields("CASIPARTICOLARI").Value = "8" Or Rs.Fields("CASIPARTICOLARI").Value = "9")
+                If Rs.Fields("NRIFERIMENTO").Value <> 0 Then lblNRiferimento.Text = Rs.Fields("NRIFERIMENTO").Value
+                If Not IsDBNull(Rs.Fields("TipoCompilazione").Value) Then cmbTipoCompilazione.Text = Rs.Fields("TipoCompilazione").Value
+            End If
+            Rs.Close()
+        End If
+
+        For i = 0 To 3
+            NomeTabella = If(TipoModello = "C", "M_INTRA_1_", "M_INTRA_2_") & Sezioni(i)
+            Cmd = New ADODB.Command
+            Cmd.ActiveConnection = Base
+            Cmd.CommandText = "SELECT * FROM " & NomeTabella & " WHERE ID = ? ORDER BY C01PROGRESSIVO"
+            Cmd.Parameters.Append(Cmd.CreateParameter("ID", DataTypeEnum.adInteger, ParameterDirectionEnum.adParamInput, 0, IdModello))
+            Rs.Open(Cmd, , CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockReadOnly)
+            RiempiDataTable(Rs, Dati(i), NomeTabella)
+            Rs.Close()
+            Griglie(i).SetDataBinding(Dati(i), NomeTabella)
+
+            ' The total is the sum of the rounded row amounts, as the entry of each row adds them;
+            ' a TER row with sign "-" counts negatively.
+            Totale = 0
+            For Each Riga As DataRow In Dati(i).Tables(NomeTabella).Rows
+                If Not IsDBNull(Riga(Importi(i))) Then
+                    If i = 1 AndAlso Riga("C07SEGNO").ToString = "-" Then
+                        Totale -= CLng(Riga(Importi(i)))
+                    Else
+                        Totale += CLng(Riga(Importi(i)))
+                    End If
+                End If
+            Next
+            CalcolaTotali(Griglie(i), 0, Totale)
+        Next
     End Sub
 
 End Class

@@ -18,40 +18,40 @@ Partial Public Class frmModello
                     ' INTRA-2 ones. Each dialog exchanges its values through basModulo.Dato.
                     If TipoModello = "C" Then
                         frmINTRA1Bis.Rigo(True, False, False)
-                        frmINTRA1Bis.ShowDialog()
+                        If frmINTRA1Bis.ShowDialog() = DialogResult.Cancel Then Exit Sub
                     Else
                         frmINTRA2Bis.Rigo(True, False, False)
-                        frmINTRA2Bis.ShowDialog()
+                        If frmINTRA2Bis.ShowDialog() = DialogResult.Cancel Then Exit Sub
                     End If
                 Case "rptcListaTer"
                     If TipoModello = "C" Then
                         frmINTRA1Ter.Rigo(True, False, False)
-                        frmINTRA1Ter.ShowDialog()
+                        If frmINTRA1Ter.ShowDialog() = DialogResult.Cancel Then Exit Sub
                     Else
                         frmINTRA2Ter.Rigo(True, False, False)
-                        frmINTRA2Ter.ShowDialog()
+                        If frmINTRA2Ter.ShowDialog() = DialogResult.Cancel Then Exit Sub
                     End If
                 Case "rptcListaQuater"
                     If TipoModello = "C" Then
                         frmINTRA1Quater.Rigo(True, False, False)
-                        frmINTRA1Quater.ShowDialog()
+                        If frmINTRA1Quater.ShowDialog() = DialogResult.Cancel Then Exit Sub
                     Else
                         frmINTRA2Quater.Rigo(True, False, False)
-                        frmINTRA2Quater.ShowDialog()
+                        If frmINTRA2Quater.ShowDialog() = DialogResult.Cancel Then Exit Sub
                     End If
                 Case "rptcListaQuinquies"
                     If TipoModello = "C" Then
                         frmINTRA1Quinquies.Rigo(True, False, False)
-                        frmINTRA1Quinquies.ShowDialog()
+                        If frmINTRA1Quinquies.ShowDialog() = DialogResult.Cancel Then Exit Sub
                     Else
                         frmINTRA2Quinquies.Rigo(True, False, False)
-                        frmINTRA2Quinquies.ShowDialog()
+                        If frmINTRA2Quinquies.ShowDialog() = DialogResult.Cancel Then Exit Sub
                     End If
 
             End Select
 
-            ' Runs after the dialog closes, whatever it returned, and rewrites the selected row
-            ' from basModulo.Dato as the dialog left it.
+            ' Runs only when the dialog was confirmed, as the Modifica command does, and rewrites
+            ' the selected row from basModulo.Dato as the dialog left it.
             AggiungiRiga(CType(sender, GridEX), True, basModulo.Dato(2), basModulo.Dato(3), basModulo.Dato(4), basModulo.Dato(5), basModulo.Dato(6), basModulo.Dato(7), basModulo.Dato(8), basModulo.Dato(9), basModulo.Dato(10), basModulo.Dato(11), basModulo.Dato(12), basModulo.Dato(13), basModulo.Dato(14), basModulo.Dato(15))
 
         End With

@@ -25,4 +25,38 @@ Partial Public Class frmModello
 
     End Sub
 
+    ' Each section's row count and amount, written by CalcolaTotali, are carried to the cover's
+    ' labels lblRighe n and lblTot n, from which Salva stores NRIGHE n and AMMONTARERIGHE n.
+    Private Sub lblBisNR_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblBisNR.TextChanged
+        lblRighe1.Text = lblBisNR.Text
+    End Sub
+
+    Private Sub lblBisAmmontare_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblBisAmmontare.TextChanged
+        lblTot1.Text = lblBisAmmontare.Text
+    End Sub
+
+    Private Sub lblTerNR_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblTerNR.TextChanged
+        lblRighe2.Text = lblTerNR.Text
+    End Sub
+
+    Private Sub lblTerAmmontare_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblTerAmmontare.TextChanged
+        lblTot2.Text = lblTerAmmontare.Text
+    End Sub
+
+    Private Sub lblQuaterNR_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblQuaterNR.TextChanged
+        lblRighe3.Text = lblQuaterNR.Text
+    End Sub
+
+    Private Sub lblQuaterAmmontare_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblQuaterAmmontare.TextChanged
+        lblTot3.Text = lblQuaterAmmontare.Text
+    End Sub
+
+    Private Sub lblQuinquiesNR_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblQuinquiesNR.TextChanged
+        lblRighe4.Text = lblQuinquiesNR.Text
+    End Sub
+
+    Private Sub lblQuinquiesAmmontare_TextChanged(ByVal sender As Object, ByVal e As System.EventArgs) Handles lblQuinquiesAmmontare.TextChanged
+        lblTot4.Text = lblQuinquiesAmmontare.Text
+    End Sub
+
 End Class

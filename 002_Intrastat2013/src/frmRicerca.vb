@@ -61,12 +61,12 @@ Public Class frmRicerca
                 rptcListaCerca.RootTable.Columns("fulltext").Visible = False
 
                 Cursor.Current = Cursors.WaitCursor
-                ' Use the OleDbDataAdapter's Fill method to fill a dataset 
+                ' RiempiDataTable (basModulo) copies the recordset into a table of the dataset
                 rsRicerca.Open("SELECT CODICE, DESCRIZIONE, FULLTEXT FROM NOMENCLATURA_COMBINATA ORDER BY ID", Base, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockReadOnly)
 
-                ' The table name given to Fill must match the data member passed to SetDataBinding
+                ' The table name given to RiempiDataTable must match the data member passed to SetDataBinding
                 ' below.
-                lAdp.Fill(ldtsTabella, rsRicerca, "NOMENCLATURA_COMBINATA")
+                RiempiDataTable(rsRicerca, ldtsTabella, "NOMENCLATURA_COMBINATA")
 
                 rptcListaCerca.SetDataBinding(ldtsTabella, "NOMENCLATURA_COMBINATA")
 
