@@ -324,6 +324,18 @@ namespace ADODB
             aperto = false;
         }
 
+        internal DataTypeEnum TipoCampo(int i)
+        {
+            switch (tipi[i])
+            {
+                case 'I': return DataTypeEnum.adInteger;
+                case 'D': return DataTypeEnum.adDouble;
+                case 'B': return DataTypeEnum.adBoolean;
+                case 'T': return DataTypeEnum.adDate;
+                default: return DataTypeEnum.adVarWChar;
+            }
+        }
+
         internal object Leggi(int i)
         {
             if (!aperto) throw Errori.Chiuso();
@@ -584,6 +596,12 @@ namespace ADODB
         }
 
         public string Name { get; private set; }
+
+        // The ADO type of the column, from its declared type (a computed or CSV column is text).
+        public DataTypeEnum Type
+        {
+            get { return rs.TipoCampo(indice); }
+        }
 
         public object Value
         {
