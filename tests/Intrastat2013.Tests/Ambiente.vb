@@ -78,7 +78,7 @@ Public Class Automa
                 Messaggi.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
             End If
             If Passi.Count > 0 AndAlso f.Visible AndAlso (f.Name = Passi.Peek().Key OrElse f.GetType().Name = Passi.Peek().Key) Then
-                Passi.Dequeue().Value(f)
+                Passi.Dequeue().Value.Invoke(f)
                 Exit Sub
             End If
         Next
