@@ -1,0 +1,15 @@
+#!/usr/bin/env bash
+# Starts Intrastat2013 under Mono: builds it if needed, starts the stand-ins of the outside
+# services (licence activation, VAT numbers), makes the empty database file and the Modelli
+# folder where the program looks for them, then runs the program (under Xvfb without a display).
+set -e
+cd "$(dirname "$0")"
+EXE=002_Intrastat2013/src/bin/Release/net48/Intrastat2013.exe
+[ -f "$EXE" ] || dotnet build Intrastat2013.slnx -c Release -v q -nologo
+bash stubs/avvia-servizi.sh
+DATI=/usr/share/ZallaFen/Intrastat2013   # CommonApplicationData\ZallaFen\Intrastat2013 under Mono
+mkdir -p "$DATI/Modelli" "$HOME/Templates"
+[ -f "$DATI/Dati2013.mdb" ] || : > "$DATI/Dati2013.mdb"
+cp 002_Intrastat2013/src/Modelli/* "$DATI/Modelli/"
+export MONO_IOMAP=all LANG=it_IT.UTF-8
+if [ -n "$DISPLAY" ]; then mono "$EXE"; else xvfb-run -a mono "$EXE"; fi
