@@ -2,8 +2,10 @@
 # Builds the solution and runs every test under Mono and Xvfb; prints "N passed, N failed".
 set -euo pipefail
 cd "$(dirname "$0")/.."
-dotnet build Intrastat2013.slnx -c Release -v q -nologo
-bash stubs/stampante-pdf.sh
+dotnet build Intrastat2013.slnx -c Release -v q -nologo -clp:ErrorsOnly
+bash stubs/stampante-pdf.sh >/dev/null
+bash stubs/avvia-servizi.sh
+trap "bash stubs/avvia-servizi.sh stop" EXIT
 mkdir -p "$HOME/Templates"
 export MONO_IOMAP=all LANG=it_IT.UTF-8
 RUNNER="$HOME/.nuget/packages/xunit.runner.console/2.9.3/tools/net472/xunit.console.exe"

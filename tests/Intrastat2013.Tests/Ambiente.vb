@@ -31,6 +31,13 @@ Module Ambiente
         Rs.Close()
     End Function
 
+    ' The program's default form instances (My.Forms of Intrastat2013).
+    Friend ReadOnly Property Maschere As Global.Intrastat2013.My.MyProject.MyForms
+        Get
+            Return Global.Intrastat2013.My.MyProject.Forms
+        End Get
+    End Property
+
 End Module
 
 ''' <summary>
@@ -77,8 +84,15 @@ Public Class Automa
                 f.Tag = "letto"
                 Messaggi.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
             End If
+            If Passi.Count = 0 AndAlso f.Visible AndAlso f.GetType().Name = "MessageBoxForm" Then
+                ' A message no step expects is closed, so a test never hangs on it.
+                f.BeginInvoke(New Action(AddressOf f.Close))
+                Exit Sub
+            End If
             If Passi.Count > 0 AndAlso f.Visible AndAlso (f.Name = Passi.Peek().Key OrElse f.GetType().Name = Passi.Peek().Key) Then
-                Passi.Dequeue().Value.Invoke(f)
+                ' The action runs from the message loop, not inside this tick, so that a message it
+                ' opens can be answered by the next ticks.
+                f.BeginInvoke(Passi.Dequeue().Value, f)
                 Exit Sub
             End If
         Next
