@@ -59,7 +59,17 @@ namespace Janus.Windows.GridEX
 
     public class GridEXFormatStyle
     {
-        public TextAlignment TextAlignment { get; set; }
+        private TextAlignment allineamento;
+
+        internal GridEXFormatStyle(GridEX grid) { this.grid = grid; }
+
+        private readonly GridEX grid;
+
+        public TextAlignment TextAlignment
+        {
+            get { return allineamento; }
+            set { allineamento = value; grid.AggiornaColonne(); }
+        }
     }
 
     public class GridEXFilterCondition
@@ -82,13 +92,24 @@ namespace Janus.Windows.GridEX
         private int width = 100;
         private TextAlignment allineamento;
 
-        internal GridEXColumn(string key) { Key = key; }
+        internal GridEXColumn(string key) { this.key = key; }
 
         internal GridEXTable Table;
         internal string Caption;
 
-        public string Key { get; set; }
-        public string DataMember { get; set; }
+        private string key, dataMember;
+
+        public string Key
+        {
+            get { return key; }
+            set { key = value; if (Table != null && Table.Grid != null) Table.Grid.AggiornaColonne(); }
+        }
+
+        public string DataMember
+        {
+            get { return dataMember; }
+            set { dataMember = value; if (Table != null && Table.Grid != null) Table.Grid.SvuotaCache(); }
+        }
         public string FormatString { get; set; }
         public FormatMode FormatMode { get; set; }
         public SortIndicator SortIndicator { get; set; }
@@ -183,7 +204,7 @@ namespace Janus.Windows.GridEX
         {
             Grid = grid;
             Columns = new GridEXColumnCollection(this);
-            HeaderFormatStyle = new GridEXFormatStyle();
+            HeaderFormatStyle = new GridEXFormatStyle(grid);
         }
 
         internal GridEX Grid;
@@ -273,7 +294,7 @@ namespace Janus.Windows.GridEX
         {
             if (DataRow == null) return i < valori.Count ? valori[i] : null;
             if (inModifica != null && inModifica.ContainsKey(i)) return inModifica[i];
-            DataColumn dc = Grid.ColonnaDati(i);
+            DataColumn dc = Grid.ColonnaDati(DataRow.Table, i);
             if (dc == null || DataRow.RowState == DataRowState.Deleted || DataRow.RowState == DataRowState.Detached) return null;
             return DataRow[dc];
         }
@@ -288,7 +309,7 @@ namespace Janus.Windows.GridEX
                 return;
             }
             if (inModifica != null) { inModifica[i] = v; return; }
-            DataColumn dc = Grid.ColonnaDati(i);
+            DataColumn dc = Grid.ColonnaDati(DataRow.Table, i);
             if (dc == null) return;
             DataRow[dc] = Converti(v, dc.DataType);
             Grid.RinfrescaRighe();
@@ -340,6 +361,8 @@ namespace Janus.Windows.GridEX
         private bool sincronizzo;
         private bool alternatingColors;
         private GridEXLayout layout;
+        private DataTable tabellaCache;
+        private DataColumn[] colonneCache;
 
         public GridEX()
         {
@@ -480,6 +503,7 @@ namespace Janus.Windows.GridEX
         /// <summary>Rilegge le righe della tabella legata (e riapplica il filtro).</summary>
         public void Refetch()
         {
+            colonneCache = null;
             if (origine != null)
             {
                 List<GridEXRow> nuove = new List<GridEXRow>();
@@ -516,14 +540,25 @@ namespace Janus.Windows.GridEX
             return origine as DataTable;
         }
 
-        internal DataColumn ColonnaDati(int i)
+        /// <summary>La colonna dati della colonna i: DataMember, oppure la Key (senza distinzione di maiuscole).</summary>
+        internal DataColumn ColonnaDati(DataTable t, int i)
         {
-            DataTable t = Tabella();
             if (t == null || i < 0 || i >= RootTable.Columns.Count) return null;
-            GridEXColumn c = RootTable.Columns[i];
-            string nome = string.IsNullOrEmpty(c.DataMember) ? c.Key : c.DataMember;
-            return nome != null && t.Columns.Contains(nome) ? t.Columns[nome] : null;
+            if (t != tabellaCache || colonneCache == null || colonneCache.Length != RootTable.Columns.Count)
+            {
+                colonneCache = new DataColumn[RootTable.Columns.Count];
+                for (int k = 0; k < colonneCache.Length; k++)
+                {
+                    GridEXColumn c = RootTable.Columns[k];
+                    string nome = string.IsNullOrEmpty(c.DataMember) ? c.Key : c.DataMember;
+                    colonneCache[k] = nome != null && t.Columns.Contains(nome) ? t.Columns[nome] : null;
+                }
+                tabellaCache = t;
+            }
+            return colonneCache[i];
         }
+
+        internal void SvuotaCache() { colonneCache = null; }
 
         internal string Testo(GridEXRow r, int i)
         {
@@ -547,7 +582,7 @@ namespace Janus.Windows.GridEX
             if (i < 0) return true;
             object v = r.Valore(i);
             string s = v == null || v is DBNull ? "" : Convert.ToString(v, CultureInfo.CurrentCulture);
-            return s.StartsWith(cerca, StringComparison.CurrentCultureIgnoreCase);
+            return s.StartsWith(cerca, StringComparison.OrdinalIgnoreCase);
         }
 
         internal void FiltraERinfresca(bool primaRiga)
@@ -568,6 +603,7 @@ namespace Janus.Windows.GridEX
 
         internal void AggiornaColonne()
         {
+            colonneCache = null;
             colonneMostrate.Clear();
             dgv.RowCount = 0;
             dgv.Columns.Clear();
@@ -599,6 +635,8 @@ namespace Janus.Windows.GridEX
             sincronizzo = true;
             try
             {
+                // Svuotare e poi riempire e' molto piu' rapido che togliere le righe una a una.
+                if (n < dgv.RowCount) dgv.Rows.Clear();
                 if (dgv.RowCount != n) dgv.RowCount = n;
             }
             finally { sincronizzo = false; }
