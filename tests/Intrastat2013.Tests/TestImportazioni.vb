@@ -107,6 +107,19 @@ Public Class TestImportazioni
         Assert.Equal("FR|12345678901|300|61091000|250|F", Leggi("SELECT C02STATO, C03CODICEIVA, C04AMMONTAREEURO, C06NOMENCLATURA, C09VALSTATEURO, C10CONCONS FROM M_INTRA_1_BIS WHERE C01PROGRESSIVO=2 AND ID=" & Id))
         Assert.Equal(2L, CLng(Valore("SELECT COUNT(*) FROM M_INTRA_1_BIS WHERE ID=" & Id)))
         Assert.Equal("U12345678|700|FT12|15/03/13|620100|B - Bonifico", Leggi("SELECT C03CODICEIVA, C04AMMONTAREEURO, C05NUMEROFT, C06DATAFT, C07CODICESERVIZIO, C09MODINCASSO FROM M_INTRA_1_QUATER WHERE ID=" & Id))
+
+        ' The company name entered in frmInputAzienda goes onto the imported models (issue 8).
+        Dim A As frmInputAzienda = Maschere.frmInputAzienda
+        A.Show()
+        A.cmbAzienda.SelectedIndex = 0
+        A.txtRagioneSociale.Text = "VERDI SPA"
+        Using Risposte As New Automa
+            Risposte.Rispondi("OK")
+            A.cmdAggiornaModelli.PerformClick()
+            Assert.Equal({"Dati anagrafici aggiornati su 1 modelli."}, Risposte.Messaggi)
+        End Using
+        A.Dispose()
+        Assert.Equal("VERDI SPA", Valore("SELECT RagioneSociale FROM M_INTRA_FRONTESPIZIO WHERE ID=" & Id))
     End Sub
 
     ' The values of a query, fields joined by "|" and rows by new lines, leaving out the fields named.
