@@ -66,6 +66,8 @@ Public Class frmPrintPreview
     Private Sub cmdStampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStampa.Click
         Try
             Me.Cursor = Cursors.WaitCursor
+            ' L'anteprima lascia sul documento il proprio controller: si torna alla stampante.
+            docPagine.PrintController = New StandardPrintController
             docPagine.Print()
         Catch ex As Exception
             MsgBox("Errore durante la stampa. " & ex.Message, MsgBoxStyle.Exclamation, Me.Text)
