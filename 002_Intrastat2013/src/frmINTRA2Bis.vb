@@ -467,10 +467,9 @@ Public Class frmINTRA2Bis
 
         End If
 
-        ' The designer default "0" counts as an empty transport mode.
         If txtDato12.Enabled Then
             If (cmbTipoCompilazione.Text = "Mensile solo dati statistici maggiore 20 milioni di euro") Then
-                If Trim(txtDato12.Text) = "" Or Trim(txtDato12.Text) = "0" Then
+                If Trim(txtDato12.Text) = "" Then
                     MsgBox("Campo 'Modo Trasp.' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                     txtDato12.Focus()
                     ControllaDati = False

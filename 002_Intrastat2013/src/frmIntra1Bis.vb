@@ -493,7 +493,7 @@ Public Class frmINTRA1Bis
 
         If txtDato11.Enabled Then
             If (cmbTipoCompilazione.Text = "Mensile solo dati statistici maggiore 20 milioni di euro") Then
-                If Trim(txtDato11.Text) = "" Or Trim(txtDato11.Text) = "0" Then
+                If Trim(txtDato11.Text) = "" Then
                     MsgBox("Campo 'Modo Trasp.' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                     txtDato11.Focus()
                     ControllaDati = False
