@@ -1,12 +1,14 @@
 #!/usr/bin/env bash
 # Starts Intrastat2013 under Mono: builds it if needed, starts the stand-ins of the outside
 # services (licence activation, VAT numbers), makes the empty database file and the Modelli
-# folder where the program looks for them, then runs the program (under Xvfb without a display).
+# folder where the program looks for them, sets up the PDF printer (CUPS) as the default printer,
+# then runs the program (under Xvfb without a display).
 set -e
 cd "$(dirname "$0")"
 EXE=002_Intrastat2013/src/bin/Release/net48/Intrastat2013.exe
 [ -f "$EXE" ] || dotnet build Intrastat2013.slnx -c Release -v q -nologo
 bash stubs/avvia-servizi.sh
+bash stubs/stampante-pdf.sh >/dev/null
 DATI=/usr/share/ZallaFen/Intrastat2013   # CommonApplicationData\ZallaFen\Intrastat2013 under Mono
 mkdir -p "$DATI/Modelli" "$HOME/Templates"
 [ -f "$DATI/Dati2013.mdb" ] || : > "$DATI/Dati2013.mdb"
