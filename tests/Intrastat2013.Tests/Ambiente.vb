@@ -31,6 +31,28 @@ Module Ambiente
         Rs.Close()
     End Function
 
+    ''' <summary>
+    ''' Adds a row to a section of frmModello as a confirmed dialog does: Valori are Dato(2), Dato(3)...
+    ''' </summary>
+    Public Sub NuovaRiga(ByVal M As frmModello, ByVal Griglia As Janus.Windows.GridEX.GridEX, ByVal Importo As Double, ByVal ParamArray Valori() As String)
+        Dim i As Integer
+        For i = 0 To 16 : Dato(i) = "" : Next
+        For i = 0 To Valori.Length - 1 : Dato(i + 2) = Valori(i) : Next
+        DatoImportoVecchio = 0
+        DatoImportoNuovo = Importo
+        M.AggiungiRiga(Griglia, False)
+    End Sub
+
+    ''' <summary>
+    ''' Closes frmModello, answering No to its "Salvo le modifiche?".
+    ''' </summary>
+    Public Sub ChiudiModello(ByVal M As frmModello)
+        Using Risposte As New Automa
+            Risposte.Rispondi("No")
+            M.Close()
+        End Using
+    End Sub
+
     ' The program's default form instances (My.Forms of Intrastat2013).
     Friend ReadOnly Property Maschere As Global.Intrastat2013.My.MyProject.MyForms
         Get

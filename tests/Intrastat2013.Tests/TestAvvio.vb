@@ -44,13 +44,6 @@ Public Class TestAvvio
         Return Maschere.frmModello
     End Function
 
-    Private Shared Sub Chiudi(ByVal M As frmModello)
-        Using Risposte As New Automa
-            Risposte.Rispondi("No")
-            M.Close()
-        End Using
-    End Sub
-
     <Fact>
     Public Sub DallaGestioneUnModelloNuovoEUnoEsistente()
         SalvaAnagraficha("ROSSI SRL", "", "IT", "01234567890", False, "", "", "", "UA01", "016100", "001")
@@ -59,14 +52,10 @@ Public Class TestAvvio
         Assert.Equal("", M.lblID.Text)
         Assert.Equal("Mod. INTRA-2 Bis", M.tabModello.TabPages(1).Text)
         Assert.Equal("C05AMMONTAREVALUTA", M.rptcListaBis.RootTable.Columns(4).DataMember)
-        For i = 0 To 16 : Dato(i) = "" : Next
-        Dato(2) = "GB" : Dato(3) = "123456789" : Dato(4) = "500" : Dato(5) = "430" : Dato(6) = "1" : Dato(7) = "84713000" : Dato(8) = "1"
-        Dato(9) = "0" : Dato(10) = "500" : Dato(11) = "E" : Dato(12) = "3" : Dato(13) = "GB" : Dato(14) = "GB" : Dato(15) = "MI"
-        DatoImportoVecchio = 0 : DatoImportoNuovo = 500
-        M.AggiungiRiga(M.rptcListaBis, False)
+        NuovaRiga(M, M.rptcListaBis, 500, "GB", "123456789", "500", "430", "1", "84713000", "1", "0", "500", "E", "3", "GB", "GB", "MI")
         M.uiCommandManagerStandard.Commands("cmdSalva").PerformClick()
         Dim Id As String = M.lblID.Text
-        Chiudi(M)
+        ChiudiModello(M)
 
         ' Closing frmModello shows frmGestioneModello again; the stored model is chosen in the list.
         Assert.True(Maschere.frmGestioneModello.Visible)
@@ -78,7 +67,7 @@ Public Class TestAvvio
         Assert.Equal(Id, E.lblID.Text)
         Assert.Equal(1, E.rptcListaBis.RowCount)
         Assert.Equal("500", E.lblBisAmmontare.Text)
-        Chiudi(E)
+        ChiudiModello(E)
         Maschere.frmGestioneModello.Dispose()
     End Sub
 

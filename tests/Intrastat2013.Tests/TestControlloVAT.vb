@@ -43,10 +43,7 @@ Public Class TestControlloVAT
         M.CostruisciModello("C")
         M.Show()
         For Each Codice In {"DE 123456789", "DE 12345", "FR 99999999999"}
-            For i As Integer = 0 To 16 : Dato(i) = "" : Next
-            Split(Codice & " 100 1 84713000 10 0 100 E 3 DE MI").CopyTo(Dato, 2)
-            DatoImportoVecchio = 0 : DatoImportoNuovo = 100
-            M.AggiungiRiga(M.rptcListaBis, False)
+            NuovaRiga(M, M.rptcListaBis, 100, Split(Codice & " 100 1 84713000 10 0 100 E 3 DE MI"))
         Next
         M.tabModello.SelectedIndex = 1
         Dim Errati As New List(Of String)

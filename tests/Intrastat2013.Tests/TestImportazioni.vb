@@ -48,13 +48,6 @@ Public Class TestImportazioni
         End Using
     End Function
 
-    Private Shared Sub Chiudi(ByVal M As frmModello)
-        Using Risposte As New Automa
-            Risposte.Rispondi("No")
-            M.Close()
-        End Using
-    End Sub
-
     <Fact>
     Public Sub ImportaUnElencoBisDaCSVNellaGriglia()
         Dim M As frmModello = Maschere.frmModello
@@ -72,7 +65,7 @@ Public Class TestImportazioni
         Assert.Equal({"AT", "0", "0", ""}, {1, 3, 5, 12}.Select(Function(i) CStr(M.rptcListaBis.SelectedItems(0).GetRow.Cells(i).Value)).ToArray())
         Assert.Equal("3", M.lblBisNR.Text)
         Assert.Equal("2.201", M.lblBisAmmontare.Text)
-        Chiudi(M)
+        ChiudiModello(M)
     End Sub
 
     <Fact>
@@ -81,7 +74,7 @@ Public Class TestImportazioni
         Dim Messaggi As List(Of String) = ImportaCSV(M, "1;DE;123456789;1000;1;84713000;10;0;1000;E;3;DE")
         Assert.Equal({"Nel file sono presenti 12 colonne invece che le 13 richieste. File non conforme."}, Messaggi)
         Assert.Equal(0, M.rptcListaBis.RowCount)
-        Chiudi(M)
+        ChiudiModello(M)
     End Sub
 
     <Fact>
@@ -135,15 +128,6 @@ Public Class TestImportazioni
         Return String.Join(vbLf, Righe)
     End Function
 
-    Private Shared Sub Riga(ByVal M As frmModello, ByVal Griglia As Janus.Windows.GridEX.GridEX, ByVal Importo As Double, ByVal ParamArray Valori() As String)
-        Dim i As Integer
-        For i = 0 To 16 : Dato(i) = "" : Next
-        For i = 0 To Valori.Length - 1 : Dato(i + 2) = Valori(i) : Next
-        DatoImportoVecchio = 0
-        DatoImportoNuovo = Importo
-        M.AggiungiRiga(Griglia, False)
-    End Sub
-
     ' Both covers and the rows of every section, without the fields the file does not carry back.
     Private Shared Function Modelli() As String
         Dim Testo As String = Leggi("SELECT * FROM M_INTRA_FRONTESPIZIO ORDER BY TIPO", "ID", "CodiceAna", "RagioneSociale", "CodiceUA", "SezioneDoganale", "ProgressivoSede", "DelegatoPartitaIVASigla", "DataFile", "TipoCompilazione", "Persona")
@@ -160,11 +144,11 @@ Public Class TestImportazioni
         M.Show()
         M.optPeriodo1.Checked = True
         M.udMese.Text = "05"
-        Riga(M, M.rptcListaBis, 1000, "DE", "123456789", "1000", "1", "84713000", "10", "0", "1000", "E", "3", "DE", "MI", "Mensile minore 20 milioni di euro")
-        Riga(M, M.rptcListaBis, 250, "FR", "12345678901", "250", "1", "61091000", "5", "2", "250", "F", "3", "FR", "TO", "Mensile minore 20 milioni di euro")
-        Riga(M, M.rptcListaQuater, 700, "AT", "U12345678", "700", "12", "15/05/13", "620100", "I - Istantanea", "B - Bonifico", "AT")
+        NuovaRiga(M, M.rptcListaBis, 1000, "DE", "123456789", "1000", "1", "84713000", "10", "0", "1000", "E", "3", "DE", "MI", "Mensile minore 20 milioni di euro")
+        NuovaRiga(M, M.rptcListaBis, 250, "FR", "12345678901", "250", "1", "61091000", "5", "2", "250", "F", "3", "FR", "TO", "Mensile minore 20 milioni di euro")
+        NuovaRiga(M, M.rptcListaQuater, 700, "AT", "U12345678", "700", "12", "15/05/13", "620100", "I - Istantanea", "B - Bonifico", "AT")
         M.uiCommandManagerStandard.Commands("cmdSalva").PerformClick()
-        Chiudi(M)
+        ChiudiModello(M)
 
         ' The INTRA-2 model goes to the file through its "Invia file" command.
         Dim A As frmModello = Maschere.frmModello
@@ -172,7 +156,7 @@ Public Class TestImportazioni
         A.Show()
         A.optPeriodo1.Checked = True
         A.udMese.Text = "05"
-        Riga(A, A.rptcListaTer, -300, "04", "0", "13", "DE", "123456789", "-", "300", "0", "1", "84713000", "300")
+        NuovaRiga(A, A.rptcListaTer, -300, "04", "0", "13", "DE", "123456789", "-", "300", "0", "1", "84713000", "300")
         Dim Cartella As String = IO.Path.GetDirectoryName(CartellaDtb.Replace("\", "/"))
         Dim Percorso As String = ""
         Using Risposte As New Automa

@@ -6,15 +6,6 @@ Public Class TestModello
         SalvaAnagraficha("ROSSI SRL", "", "IT", "01234567890", False, "", "", "", "UA01", "016100", "001")
     End Sub
 
-    Private Shared Sub Riga(ByVal M As frmModello, ByVal Griglia As Janus.Windows.GridEX.GridEX, ByVal Importo As Double, ByVal ParamArray Valori() As String)
-        Dim i As Integer
-        For i = 0 To 16 : Dato(i) = "" : Next
-        For i = 0 To Valori.Length - 1 : Dato(i + 2) = Valori(i) : Next
-        DatoImportoVecchio = 0
-        DatoImportoNuovo = Importo
-        M.AggiungiRiga(Griglia, False)
-    End Sub
-
     ' A new INTRA-1 model of May, with two BIS rows and one QUATER row, saved.
     Private Shared Function NuovoModelloSalvato() As frmModello
         Dim M As frmModello = Maschere.frmModello
@@ -22,19 +13,12 @@ Public Class TestModello
         M.Show()
         M.optPeriodo1.Checked = True
         M.udMese.Text = "05"
-        Riga(M, M.rptcListaBis, 1000.4, "DE", "123456789", "1000,4", "1", "84713000", "10", "0", "1000", "E", "3", "DE", "MI", "Mensile minore 20 milioni di euro")
-        Riga(M, M.rptcListaBis, 250, "FR", "12345678901", "250", "1", "61091000", "5", "0", "250", "F", "3", "FR", "TO", "Mensile minore 20 milioni di euro")
-        Riga(M, M.rptcListaQuater, 700, "AT", "U12345678", "700", "12", "15/05/13", "620100", "I", "B", "AT")
+        NuovaRiga(M, M.rptcListaBis, 1000.4, "DE", "123456789", "1000,4", "1", "84713000", "10", "0", "1000", "E", "3", "DE", "MI", "Mensile minore 20 milioni di euro")
+        NuovaRiga(M, M.rptcListaBis, 250, "FR", "12345678901", "250", "1", "61091000", "5", "0", "250", "F", "3", "FR", "TO", "Mensile minore 20 milioni di euro")
+        NuovaRiga(M, M.rptcListaQuater, 700, "AT", "U12345678", "700", "12", "15/05/13", "620100", "I", "B", "AT")
         M.uiCommandManagerStandard.Commands("cmdSalva").PerformClick()
         Return M
     End Function
-
-    Private Shared Sub Chiudi(ByVal M As frmModello)
-        Using Risposte As New Automa
-            Risposte.Rispondi("No")
-            M.Close()
-        End Using
-    End Sub
 
     <Fact>
     Public Sub SalvaERiapreIlModelloConGliStessiRighiETotali()
@@ -49,7 +33,7 @@ Public Class TestModello
         Assert.Equal(700.0, CDbl(Valore("SELECT AMMONTARERIGHE3 FROM M_INTRA_FRONTESPIZIO WHERE ID=" & Id)))
         Assert.Equal(2L, CLng(Valore("SELECT COUNT(*) FROM M_INTRA_1_BIS WHERE ID=" & Id)))
         Assert.Equal(1L, CLng(Valore("SELECT COUNT(*) FROM M_INTRA_1_QUATER WHERE ID=" & Id)))
-        Chiudi(M)
+        ChiudiModello(M)
 
         Dim R As frmModello = Maschere.frmModello
         Assert.NotSame(M, R)
@@ -75,7 +59,7 @@ Public Class TestModello
         Assert.Equal("FR", Valore("SELECT C02STATO FROM M_INTRA_1_BIS WHERE ID=" & Id))
         Assert.Equal(1L, CLng(Valore("SELECT COUNT(*) FROM M_INTRA_1_BIS WHERE ID=" & Id)))
         Assert.Equal(250.0, CDbl(Valore("SELECT AMMONTARERIGHE1 FROM M_INTRA_FRONTESPIZIO WHERE ID=" & Id)))
-        Chiudi(R)
+        ChiudiModello(R)
     End Sub
 
     <Fact>
@@ -94,14 +78,14 @@ Public Class TestModello
 
     <Fact>
     Public Sub UnModelloNuovoDopoUnMensileProponeIlMeseSuccessivo()
-        Chiudi(NuovoModelloSalvato())
+        ChiudiModello(NuovoModelloSalvato())
         Dim N As frmModello = Maschere.frmModello
         N.CostruisciModello("C")
         N.Show()
         Assert.True(N.optPeriodo1.Checked)
         Assert.Equal("06", N.udMese.Text)
         Assert.Equal(0, N.rptcListaBis.RowCount)
-        Chiudi(N)
+        ChiudiModello(N)
     End Sub
 
 End Class
