@@ -247,7 +247,9 @@ namespace DllModelli2013
                         celle[c] = (valori[c] is DateTime ? ((DateTime)valori[c]).ToString("dd/MM/yyyy") : Testo(valori[c])).PadRight(larghezza);
                         break;
                     default:
-                        celle[c] = Testo(valori[c]).PadRight(larghezza);
+                        // Text is cut to its column, as frmInvioTelematico's Alfa writes it: the
+                        // payment-mode columns hold "I - Istantanea" and print "I".
+                        celle[c] = Testo(valori[c]).PadRight(larghezza).Substring(0, larghezza);
                         break;
                 }
             }

@@ -20,7 +20,7 @@ Public Class frmINTRA1Quinquies
             txtDato7.Text = Dato(7)
             If CliFor = False Then
                 txtDato2.Text = Dato(2)
-                cmbDato3.Text = Dato(3)
+                If IsNumeric(Dato(3)) Then cmbDato3.Text = Format(CInt(Dato(3)), "00")
                 txtDato4.Text = Dato(4)
                 txtDato5.Text = Dato(5)
                 txtDato8.Text = Dato(8)

@@ -15,7 +15,7 @@ Dim Modifica As Boolean = False
             txtDato7.Text = basModulo.Dato(7)
             If Not CliFor Then
                 txtDato2.Text = basModulo.Dato(2)
-                cmbDato3.Text = basModulo.Dato(3)
+                If IsNumeric(basModulo.Dato(3)) Then cmbDato3.Text = Format(CInt(basModulo.Dato(3)), "00")
                 txtDato4.Text = basModulo.Dato(4)
                 txtDato5.Text = basModulo.Dato(5)
                 txtDato8.Text = basModulo.Dato(8)

@@ -15,13 +15,14 @@ Public Class TestDialoghi
         Return M.Controls.Find(Nome, True)(0).Text
     End Function
 
-    ' Cells 1.. of the row against Dato(2)..: the values typed in the dialog.
+    ' Cells 1.. of the row against Dato(2)..: the values typed in the dialog (numbers as numbers,
+    ' so the QUINQUIES year "09" is stored as 9).
     Private Shared Sub VerificaRiga(ByVal Griglia As Janus.Windows.GridEX.GridEX, ByVal Campi() As String)
         Assert.Equal(1, Griglia.RowCount)
         Griglia.Row = 0
         Dim r As Janus.Windows.GridEX.GridEXRow = Griglia.SelectedItems(0).GetRow
         For n As Integer = 2 To Campi.Length + 1
-            Assert.Equal(Campi(n - 2), CStr(r.Cells(n - 1).Value))
+            If TypeOf r.Cells(n - 1).Value Is String Then Assert.Equal(Campi(n - 2), r.Cells(n - 1).Value) Else Assert.Equal(CDbl(Campi(n - 2)), CDbl(r.Cells(n - 1).Value))
         Next
     End Sub
 
@@ -32,8 +33,8 @@ Public Class TestDialoghi
     <InlineData("A", 2, "frmINTRA2Ter", "0|2|12|GB|123456789|+|1000|1200|1|84713000|1000", 8, 1, 5, "Stato")>
     <InlineData("C", 3, "frmINTRA1Quater", "DE|123456789|1000|F1|15/05/13|620100|I - Istantanea|B - Bonifico|DE", 4, 1, 2, "Stato")>
     <InlineData("A", 3, "frmINTRA2Quater", "GB|123456789|1000|1200|F1|15/05/13|620100|I - Istantanea|B - Bonifico|DE", 4, 1, 2, "Stato")>
-    <InlineData("C", 4, "frmINTRA1Quinquies", "016100|12|123|2|DE|123456789|1000|F1|15/05/13|620100|I - Istantanea|B - Bonifico|DE", 8, 1, 2, "Sezione doganale")>
-    <InlineData("A", 4, "frmINTRA2Quinquies", "016100|12|123|2|GB|123456789|1000|1200|F1|15/05/13|620100|I - Istantanea|B - Bonifico|DE", 8, 1, 2, "Sezione doganale")>
+    <InlineData("C", 4, "frmINTRA1Quinquies", "016100|09|123|2|DE|123456789|1000|F1|15/05/13|620100|I - Istantanea|B - Bonifico|DE", 8, 1, 2, "Sezione doganale")>
+    <InlineData("A", 4, "frmINTRA2Quinquies", "016100|09|123|2|GB|123456789|1000|1200|F1|15/05/13|620100|I - Istantanea|B - Bonifico|DE", 8, 1, 2, "Sezione doganale")>
     Public Sub RigaInseritaModificataERifiutata(ByVal Modello As String, ByVal Tab As Integer, ByVal Dialogo As String, ByVal Valori As String, ByVal Importo As Integer, ByVal Segno As Integer, ByVal Obbligatorio As Integer, ByVal NomeCampo As String)
         NuovoDatabase()
         Dim Campi() As String = Valori.Split("|"c)
@@ -77,7 +78,8 @@ Public Class TestDialoghi
         Assert.Equal(Segno * 1000.0, CDbl(Etichetta(M, "lblTot" & Tab)))
         Assert.Equal(1L, CLng(Valore("SELECT COUNT(*) FROM ANA_CLI_FOR WHERE DENOMINAZIONE='PROVA SRL'")))
 
-        ' Modifica reloads the row in the dialog; a new amount changes the row and the total.
+        ' Modifica reloads the row in the dialog (the QUINQUIES year "09" among it); a new amount
+        ' changes the row and the total.
         Campi(Importo - 2) = "1500"
         Using a As New Automa
             a.Quando(Dialogo, Sub(f)

@@ -16,15 +16,15 @@ Public Class TestImportazioni
         If TypeOf f Is Form Then Automa.Premi(f, "Open")
     End Sub
 
-    ' Imports the CSV file of these lines into the BIS list of a new INTRA-1 model, through the
-    ' model's command and frmImportaCSV's button; returns the messages shown.
-    Private Shared Function ImportaCSV(ByVal M As frmModello, ByVal ParamArray Righe() As String) As List(Of String)
+    ' Imports the CSV file of these lines into the list on tab Scheda of an INTRA-1 model, through
+    ' the model's command and frmImportaCSV's button; returns the messages shown.
+    Private Shared Function ImportaCSV(ByVal M As frmModello, ByVal Scheda As Integer, ByVal ParamArray Righe() As String) As List(Of String)
         Dim Csv As String = IO.Path.Combine(IO.Path.GetDirectoryName(CartellaDtb.Replace("\", "/")), "elenco.csv")
         IO.File.WriteAllLines(Csv, Righe)
         IO.Directory.CreateDirectory(Environment.GetFolderPath(Environment.SpecialFolder.Templates))
         M.CostruisciModello("C")
         M.Show()
-        M.tabModello.SelectedIndex = 1
+        M.tabModello.SelectedIndex = Scheda
         Using a As New Automa
             a.Quando("frmImportaCSV", Sub(f) CType(f, frmImportaCSV).cmdImporta.PerformClick()) _
              .Quando("DialogForm", Sub(f) ScegliFile(f, Csv)).Rispondi("OK") _
@@ -51,7 +51,7 @@ Public Class TestImportazioni
     <Fact>
     Public Sub ImportaUnElencoBisDaCSVNellaGriglia()
         Dim M As frmModello = Maschere.frmModello
-        Dim Messaggi As List(Of String) = ImportaCSV(M, "C01;C02;C03;C04;C05;C06;C07;C08;C09;C10;C11;C12;C13",
+        Dim Messaggi As List(Of String) = ImportaCSV(M, 1, "C01;C02;C03;C04;C05;C06;C07;C08;C09;C10;C11;C12;C13",
             "1;DE;123456789;1000;1;84713000;10;0;1000;E;3;DE;MI",
             "2;F R;12345678901;1.200,6;1;6109.10.00;5;0;250;F;3;FR;TO",
             "3;AT;U12345678;;2;xx;7;0;80;E;1;AT;")
@@ -65,13 +65,20 @@ Public Class TestImportazioni
         Assert.Equal({"AT", "0", "0", ""}, {1, 3, 5, 12}.Select(Function(i) CStr(M.rptcListaBis.SelectedItems(0).GetRow.Cells(i).Value)).ToArray())
         Assert.Equal("3", M.lblBisNR.Text)
         Assert.Equal("2.201", M.lblBisAmmontare.Text)
+
+        ' A TER list: a "-" row counts negatively in the section total.
+        Messaggi = ImportaCSV(M, 2, "C01;C02;C03;C04;C05;C06;C07;C08;C09;C10;C11",
+            "1;3;0;13;DE;123456789;-;300;1;84713000;300",
+            "2;3;0;13;FR;12345678901;+;120;1;61091000;120")
+        Assert.Equal({"Importazione terminata."}, Messaggi)
+        Assert.Equal("-180", M.lblTerAmmontare.Text)
         ChiudiModello(M)
     End Sub
 
     <Fact>
     Public Sub UnCSVConColonneSbagliateVieneRifiutato()
         Dim M As frmModello = Maschere.frmModello
-        Dim Messaggi As List(Of String) = ImportaCSV(M, "1;DE;123456789;1000;1;84713000;10;0;1000;E;3;DE")
+        Dim Messaggi As List(Of String) = ImportaCSV(M, 1, "1;DE;123456789;1000;1;84713000;10;0;1000;E;3;DE")
         Assert.Equal({"Nel file sono presenti 12 colonne invece che le 13 richieste. File non conforme."}, Messaggi)
         Assert.Equal(0, M.rptcListaBis.RowCount)
         ChiudiModello(M)

@@ -13,7 +13,7 @@ Public Class TestStampa
         Rs("PartitaIVA").Value = "01234567890" : Rs("Persona").Value = False : Rs("TIPO").Value = "C"
         Rs("ANNO").Value = "13" : Rs("PERIODICITA").Value = "M" : Rs("PERIODO").Value = "05"
         Rs("NRIGHE1").Value = 2 : Rs("AMMONTARERIGHE1").Value = 1234567
-        Rs("NRIGHE2").Value = 0 : Rs("AMMONTARERIGHE2").Value = 0 : Rs("NRIGHE3").Value = 0 : Rs("AMMONTARERIGHE3").Value = 0
+        Rs("NRIGHE2").Value = 0 : Rs("AMMONTARERIGHE2").Value = 0 : Rs("NRIGHE3").Value = 1 : Rs("AMMONTARERIGHE3").Value = 620
         Rs("NRIGHE4").Value = 0 : Rs("AMMONTARERIGHE4").Value = 0
         Rs.Update()
         IdModello = CStr(Rs("ID").Value)
@@ -26,6 +26,14 @@ Public Class TestStampa
             Rs("C05NATURATRANS").Value = "1" : Rs("C06NOMENCLATURA").Value = "84713000" : Rs("C11MODOTRASP").Value = 3
             Rs.Update()
         Next
+        Rs.Close()
+        Rs.Open("SELECT * FROM M_INTRA_1_QUATER", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
+        Rs.AddNew()
+        Rs("ID").Value = IdModello : Rs("CodiceAna").Value = "0" : Rs("C01PROGRESSIVO").Value = 1 : Rs("C02STATO").Value = "FR"
+        Rs("C03CODICEIVA").Value = "12345678901" : Rs("C04AMMONTAREEURO").Value = 620 : Rs("C05NUMEROFT").Value = "FT1"
+        Rs("C06DATAFT").Value = "15/05/13" : Rs("C07CODICESERVIZIO").Value = "620200"
+        Rs("C08MODEROGAZIONE").Value = "I - Istantanea" : Rs("C09MODINCASSO").Value = "A - Accredito" : Rs("C10PAESEPAG").Value = "FR"
+        Rs.Update()
         Rs.Close()
     End Sub
 
@@ -63,6 +71,8 @@ Public Class TestStampa
         Assert.Contains("123456789", Testo)
         Assert.Contains("12345678901", Testo)
         Assert.Contains("1.234.000", Testo)
+        ' The payment-mode columns of the QUATER row print their code letter only.
+        Assert.Matches("620200\s+I\s+A\s+FR\s*$", Testo.Split(ControlChars.Lf).Single(Function(l) l.Contains("620200")))
         ' The cover's four totals (rows and amount of each section) end in the same column.
         Dim Totali = Testo.Split(ControlChars.Lf).Where(Function(l) Text.RegularExpressions.Regex.IsMatch(l, "^\s+\d+\s+[\d.]+\s*$")).ToList()
         Assert.Equal(4, Totali.Count)
