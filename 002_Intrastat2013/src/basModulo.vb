@@ -532,6 +532,15 @@ Nonvero:
         FmtSQLPar = Par
     End Function
 
+    ''' <summary>
+    ''' A "-" correction counts negatively in a TER section total (the TER dialogs and the CSV
+    ''' import), as frmModello's EliminaRiga takes it off.
+    ''' </summary>
+    Public Function ImportoConSegno(ByVal Importo As String, ByVal Segno As String) As Double
+        ImportoConSegno = CDbl(Importo)
+        If Segno = "-" Then ImportoConSegno = -ImportoConSegno
+    End Function
+
     Public Sub RiempiDataTable(ByVal Rs As ADODB.Recordset, ByVal ds As DataSet, ByVal NomeTabella As String)
         'COPIA LE RIGHE DI UN RECORDSET APERTO NELLA TABELLA NomeTabella DEL DATASET (CREANDOLA CON LE SUE COLONNE SE MANCA)
         Dim Tabella As DataTable = ds.Tables(NomeTabella)

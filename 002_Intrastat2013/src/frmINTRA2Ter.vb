@@ -112,15 +112,6 @@ Public Class frmINTRA2Ter
     End Sub
 
     ''' <summary>
-    ''' A "-" correction counts negatively in the section total, as frmModello's EliminaRiga takes
-    ''' it off.
-    ''' </summary>
-    Private Function ImportoConSegno(ByVal Importo As String, ByVal Segno As String) As Double
-        ImportoConSegno = CDbl(Importo)
-        If Segno = "-" Then ImportoConSegno = -ImportoConSegno
-    End Function
-
-    ''' <summary>
     ''' One handler serves every lookup button and dispatches on the button name. An empty
     ''' RisultatoRicerca means nothing was picked, and focus returns to the field.
     ''' </summary>

@@ -445,7 +445,7 @@ Public Class frmImportaCSV
 
           ' For this list Ammontare Euro is in Dato(8), which the total receives with the sign in Dato(7).
           frmModello.AggiungiRiga(grdLista, False, Dato(2), Dato(3), Dato(4), Dato(5), Dato(6), Dato(7), Dato(8), Dato(9), Dato(10), Dato(11))
-          frmModello.CalcolaTotali(grdLista, 0, IIf(Dato(7) = "-", -CLng(Dato(8)), Dato(8)), False)
+          frmModello.CalcolaTotali(grdLista, 0, ImportoConSegno(Dato(8), Dato(7)), False)
 
           Application.DoEvents()
           rst.MoveNext()
@@ -922,7 +922,7 @@ Public Class frmImportaCSV
           If IsNumeric(Dato(12)) = False Then Dato(12) = "0"
 
           frmModello.AggiungiRiga(grdLista, False, Dato(2), Dato(3), Dato(4), Dato(5), Dato(6), Dato(7), Dato(8), Dato(9), Dato(10), Dato(11), Dato(12))
-          frmModello.CalcolaTotali(grdLista, 0, IIf(Dato(7) = "-", -CLng(Dato(8)), Dato(8)), False)
+          frmModello.CalcolaTotali(grdLista, 0, ImportoConSegno(Dato(8), Dato(7)), False)
 
           Application.DoEvents()
           rst.MoveNext()
