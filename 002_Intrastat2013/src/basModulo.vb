@@ -304,12 +304,12 @@ L0:     GestioneERRORE("CreaCodiceAzienda")
     End Sub
     Public Function ControlloVersione(ByVal MajV As Integer, ByVal MinV As Integer, ByVal RevV As Integer, ByVal MajN As Integer, ByVal MinN As Integer, ByVal RevN As Integer, ByVal Minore As Boolean) As Boolean
         ControlloVersione = False
-        ' Returns False only when every part of V is at least the matching part of N, each part
-        ' compared on its own.
+        ' The parts are compared in order major, minor, revision: the result is True only
+        ' when V is earlier than N, so 2.0.9 against 2.1.0 gives True and 2.0.0 against 1.5.0 False.
         If Minore = True Then
             If MajV >= MajN Then
-                If MinV >= MinN Then
-                    If RevV >= RevN Then
+                If MinV >= MinN Or MajV > MajN Then
+                    If RevV >= RevN Or MajV > MajN Or MinV > MinN Then
                         GoTo Nonvero
                     End If
                 End If
@@ -346,7 +346,8 @@ Nonvero:
             Case "DK"
                 StatoConValutaEuro = False
             Case "EE"
-                StatoConValutaEuro = False
+                ' Estonia has used the euro since 2011.
+                StatoConValutaEuro = True
             Case "GB"
                 StatoConValutaEuro = False
             Case "HU"

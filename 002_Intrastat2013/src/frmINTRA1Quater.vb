@@ -170,8 +170,7 @@ Public Class frmINTRA1Quater
     ''' <summary>
     ''' The checks run in screen order and stop at the first failure, which shows a message, focuses
     ''' the field and returns False. Any runtime error, such as CDbl on non-numeric amount text or a
-    ''' database error, is passed to GestioneERRORE and execution resumes at the next statement. In
-    ''' that case the result stays True unless a later check sets it to False.
+    ''' database error, is passed to GestioneERRORE and also returns False.
     ''' </summary>
     Private Function ControllaDati() As Boolean
 
@@ -325,7 +324,7 @@ Public Class frmINTRA1Quater
 Errore:
 
         GestioneERRORE(Me.Text)
-        Resume Next
+        ControllaDati = False
 
     End Function
     Private Sub txtDato_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDato4.KeyPress
@@ -366,7 +365,7 @@ Errore:
                 End If
 
             Case Else
-                Me.DialogResult = DialogResult.Cancel
+                Me.DialogResult = DialogResult.None
 
         End Select
 

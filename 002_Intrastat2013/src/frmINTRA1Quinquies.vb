@@ -93,10 +93,9 @@ Public Class frmINTRA1Quinquies
                     Me.Close()
                     Me.Dispose()
                 End If
-            ' Cancel in the message box leaves Dato untouched. Under ShowDialog, setting
-            ' DialogResult still closes the dialog.
+            ' Cancel in the message box leaves Dato untouched and keeps the dialog open.
             Case Else
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                Me.DialogResult = Windows.Forms.DialogResult.None
         End Select
     End Sub
 
@@ -207,8 +206,8 @@ Public Class frmINTRA1Quinquies
     End Sub
 
     Private Function ControllaDati() As Boolean
-        ' The result starts as True. Reaching Exit Function, or resuming after an error reported
-        ' by GestioneERRORE, counts as valid. Only an explicit Return False rejects.
+        ' The result starts as True. Reaching Exit Function counts as valid. An explicit Return
+        ' False, or an error reported by GestioneERRORE, rejects.
         On Error GoTo Errore_Gestione
         Dim Riscontro As New ADODB.Recordset
         Dim Trovato As Boolean = False
@@ -352,7 +351,7 @@ Public Class frmINTRA1Quinquies
         Exit Function
 Errore_Gestione:
         GestioneERRORE(Me.Text)
-        Resume Next
+        ControllaDati = False
     End Function
 
     Private Sub txtDato_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDato2.KeyPress, txtDato4.KeyPress, txtDato5.KeyPress, txtDato8.KeyPress

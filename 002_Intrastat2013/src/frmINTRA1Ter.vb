@@ -82,7 +82,7 @@ Public Class frmINTRA1Ter
 
             Case Else
 
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                Me.DialogResult = Windows.Forms.DialogResult.None
 
         End Select
 
@@ -309,7 +309,7 @@ ErrCntrll:
 
         Call GestioneERRORE(Me.Text)
 
-        Resume Next
+        ControllaDati = False
 
     End Function
 

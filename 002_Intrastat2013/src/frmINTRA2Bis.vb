@@ -102,7 +102,7 @@ Public Class frmINTRA2Bis
 
             Case Else
 
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                Me.DialogResult = Windows.Forms.DialogResult.None
 
         End Select
 
@@ -469,7 +469,7 @@ Public Class frmINTRA2Bis
 
         If txtDato12.Enabled Then
             If (cmbTipoCompilazione.Text = "Mensile solo dati statistici maggiore 20 milioni di euro") Then
-                If Trim(txtDato12.Text) = "" Then
+                If Trim(txtDato12.Text) = "" Or Trim(txtDato12.Text) = "0" Then
                     MsgBox("Campo 'Modo Trasp.' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                     txtDato12.Focus()
                     ControllaDati = False
@@ -580,7 +580,7 @@ ErrCntrll:
 
         Call GestioneERRORE(Me.Text)
 
-        Resume Next
+        ControllaDati = False
 
     End Function
 

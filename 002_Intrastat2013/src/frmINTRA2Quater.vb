@@ -106,9 +106,9 @@ Public Class frmINTRA2Quater
 
             Case Else
 
-                ' Setting DialogResult on a form shown with ShowDialog closes it, leaving Dato
+                ' Cancel in the message box keeps the dialog open for editing, leaving Dato
                 ' untouched.
-                Me.DialogResult = DialogResult.Cancel
+                Me.DialogResult = DialogResult.None
 
         End Select
 
@@ -395,10 +395,8 @@ Public Class frmINTRA2Quater
         Exit Function
 vbErrorHandler:
         Call GestioneERRORE(Me.Text)
-        ' After GestioneERRORE reports an error, execution resumes at the statement after the one
-        ' that failed. ControllaDati keeps whatever value it was last given, and it starts as
-        ' True.
-        Resume Next
+        ' An error reported by GestioneERRORE rejects the row.
+        ControllaDati = False
 
     End Function
 

@@ -80,9 +80,9 @@ Dim Modifica As Boolean = False
                     Me.Dispose()
                 End If
             Case Else
-                ' Setting DialogResult on a modal form closes it. Answering Cancel therefore also
-                ' closes the dialog, but Dato(1) is left unchanged.
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                ' Answering Cancel keeps the dialog open for editing, and Dato(1) is left
+                ' unchanged.
+                Me.DialogResult = Windows.Forms.DialogResult.None
         End Select
     End Sub
 
@@ -178,8 +178,7 @@ Dim Modifica As Boolean = False
 
     Private Function ControllaDati() As Boolean
 
-        ' Any runtime error is passed to GestioneERRORE, and execution resumes at the following
-        ' statement.
+        ' Any runtime error is passed to GestioneERRORE and rejects the row.
         On Error GoTo PROC_ERR
 
         Dim rsVerificaDati As New Recordset
@@ -323,7 +322,7 @@ Dim Modifica As Boolean = False
 
 PROC_ERR:
         GestioneERRORE(Me.Text)
-        Resume Next
+        ControllaDati = False
     End Function
 
     Private Sub txtDato_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDato8.KeyPress, txtDato9.KeyPress

@@ -83,7 +83,7 @@ Public Class frmINTRA2Ter
 
             Case Else
 
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                Me.DialogResult = Windows.Forms.DialogResult.None
 
         End Select
 
@@ -322,7 +322,7 @@ ErrCntrll:
 
         Call GestioneERRORE(Me.Text)
 
-        Resume Next
+        ControllaDati = False
 
     End Function
 

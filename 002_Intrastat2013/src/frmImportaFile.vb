@@ -387,13 +387,14 @@ Public Class frmImportaFile
 
                                             RsGController.Fields("TipoCompilazione").value = "Nessun controllo"
 
-                                            ' IDMax is taken from this header row and written as
-                                            ' ID on every following detail record (types 1 to 4)
-                                            ' until the next type 0 record replaces it. Detail
-                                            ' lines that come before any header get the initial 0.
-                                            IDMax = RsGController.Fields("ID").value
-                                            
                                             RsGController.Update()
+
+                                            ' IDMax is taken from this header row once Update has
+                                            ' stored it, and written as ID on every following
+                                            ' detail record (types 1 to 4) until the next type 0
+                                            ' record replaces it. Detail lines that come before any
+                                            ' header get the initial 0.
+                                            IDMax = RsGController.Fields("ID").value
                                             RsGController.Close()
 
                                         Case "1"

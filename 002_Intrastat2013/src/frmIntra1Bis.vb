@@ -106,7 +106,7 @@ Public Class frmINTRA1Bis
 
             Case Else
 
-                Me.DialogResult = Windows.Forms.DialogResult.Cancel
+                Me.DialogResult = Windows.Forms.DialogResult.None
 
         End Select
 
@@ -296,8 +296,7 @@ Public Class frmINTRA1Bis
     ''' </summary>
     Private Function ControllaDati() As Boolean
 
-        ' Any runtime error is reported through GestioneERRORE, and execution resumes at the
-        ' statement after the one that failed.
+        ' Any runtime error is reported through GestioneERRORE and rejects the row.
         On Error GoTo ErrCntrll
 
         Dim rec As New ADODB.Recordset
@@ -493,7 +492,7 @@ Public Class frmINTRA1Bis
 
         If txtDato11.Enabled Then
             If (cmbTipoCompilazione.Text = "Mensile solo dati statistici maggiore 20 milioni di euro") Then
-                If Trim(txtDato11.Text) = "" Then
+                If Trim(txtDato11.Text) = "" Or Trim(txtDato11.Text) = "0" Then
                     MsgBox("Campo 'Modo Trasp.' obbligatorio.", MsgBoxStyle.Exclamation, "Controllo")
                     txtDato11.Focus()
                     ControllaDati = False
@@ -605,7 +604,7 @@ ErrCntrll:
 
         Call GestioneERRORE(Me.Text)
 
-        Resume Next
+        ControllaDati = False
 
     End Function
 
@@ -734,11 +733,12 @@ ErrorHand:
     End Sub
 
     ''' <summary>
-    ''' New rows get the compilation type list here and default to the main form's choice. Rigo must
-    ''' run before the form is shown, because Modifica is read at load time.
+    ''' New rows get the compilation type list here and default to the main form's choice, unless
+    ''' Rigo has already filled the list. Rigo must run before the form is shown, because Modifica is
+    ''' read at load time.
     ''' </summary>
     Private Sub frmINTRA1Bis_Load(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.Load
-        If Not (Modifica) Then
+        If Not (Modifica) And cmbTipoCompilazione.Items.Count = 0 Then
             cmbTipoCompilazione.Items.AddRange(New Object() {"Nessun controllo", "Trimestrale", "Mensile per opzione", "Mensile minore 20 milioni di euro", "Mensile maggiore 20 milioni di euro", "Mensile solo dati statistici minore 20 milioni di euro", "Mensile solo dati statistici maggiore 20 milioni di euro"})
             cmbTipoCompilazione.Text = frmModello.cmbTipoCompilazione.Text
         End If

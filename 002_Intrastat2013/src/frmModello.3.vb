@@ -18,7 +18,7 @@ Partial Public Class frmModello
         If TipoModello = "C" Then
             Me.Text = "Modello INTRA-1 Anno 2013"
             'FORZO INTRA-1
-            tabModello.TabIndex = 0
+            tabModello.SelectedIndex = 0
             ' tabModello must already hold at least five pages, or these indexes throw. Page 0 is
             ' the main form and pages 1 to 4 are Bis, Ter, Quater and Quinquies in that order.
             tabModello.TabPages(0).Text = "Mod. INTRA-1"

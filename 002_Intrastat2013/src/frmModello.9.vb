@@ -105,6 +105,7 @@ Partial Public Class frmModello
             If IsDBNull(rec1.Fields("SezioneDoganale").Value) = False Then V(9) = rec1.Fields("SezioneDoganale").Value
             If IsDBNull(rec1.Fields("ProgressivoSede").Value) = False Then V(10) = rec1.Fields("ProgressivoSede").Value
         End If
+        rec1.Close()
 
         rec.Fields("RagioneSociale").Value = V(0)
         rec.Fields("Nome").Value = V(1)
@@ -154,10 +155,10 @@ Partial Public Class frmModello
         ' the sections refer to it.
         rec.Update()
 
-        ' The new ID is read back only after Update, and every detail row below uses it as its key
+        ' The ID is read back only after Update, and every detail row below uses it as its key
         ' through CLng(lblID.Text). This line must therefore stay before any section is written.
-        ' An existing ID is left as it is.
-        If lblID.Text = "" Then lblID.Text = rec.Fields("ID").Value
+        ' A cover row added because the stored ID no longer matched gives its new ID here too.
+        lblID.Text = rec.Fields("ID").Value
 
         rec.Close()
 

@@ -64,6 +64,7 @@ Public NotInheritable Class frmStart
 
             openfiledialogDatabase.InitialDirectory = System.Environment.GetFolderPath(Environment.SpecialFolder.CommonApplicationData)
             openfiledialogDatabase.ShowDialog()
+            Me.Enabled = False
 
             ' The dialog's FileName is preset to the bare "Dati2013.mdb", while a chosen file
             ' comes back as a full path, so cancelling leaves this value and ends the program.
@@ -94,7 +95,7 @@ Public NotInheritable Class frmStart
 
         'Conversioni (basConversioni)
         lblConversioni.Visible = True
-        ' Company selection opens only when the conversions succeed.
+        ' Company selection opens only when the conversions succeed; otherwise the program ends.
         If Conversioni() = True Then
 
             lblConversioni.Visible = False
@@ -107,6 +108,11 @@ Public NotInheritable Class frmStart
 
             Me.Close()
             Me.Dispose()
+
+        Else
+
+            ' The error has been reported; without the conversions the program cannot go on.
+            End
 
         End If
     End Sub

@@ -18,8 +18,8 @@ Public Class frmTabelle
 
     Private Sub frmTabelle_FormClosing(ByVal sender As Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' An enabled cmdSalva doubles as the "unsaved changes" flag. AbilitaControlli sets it, and
-        ' only keys typed into txtDato0 or txtDato1 turn it on. Answering No lets the form close
-        ' without saving.
+        ' only keys typed into txtDato0, txtDato1 or txtDato2 turn it on. Answering No lets the form
+        ' close without saving.
         Select Case uiCommandManagerStandard.Commands("cmdSalva").IsEnabled
             '''''''''''''''''''''''''''''''''''''''''''''''''''''' ComandoSalva Abilitato
             Case True
@@ -353,11 +353,9 @@ Errori:
         '******************************************************
         '*******************************************************
         Exit Sub
-' Resume Next continues with the statement after the failing one. After a failed Update, the list
-' is still reloaded and the fields are still cleared.
+' After a failed Update the typed values stay in the boxes and Save stays enabled.
 Errori:
         GestioneERRORE(Me.Text)
-        Resume Next
         '
     End Sub
     ''' <summary>
@@ -429,7 +427,7 @@ Errori:
         End If
         Exit Sub
     End Sub
-    Private Sub txtDato_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDato0.KeyPress, txtDato1.KeyPress
+    Private Sub txtDato_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDato0.KeyPress, txtDato1.KeyPress, txtDato2.KeyPress
         Call AbilitaControlli(True)
     End Sub
     '---------------------------------------------------------------------

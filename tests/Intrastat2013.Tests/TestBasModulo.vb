@@ -42,4 +42,18 @@ Public Class TestBasModulo
         Assert.False(ControlloCodiceIVAEuropeo("NL", "123456789b01"))
     End Sub
 
+    <Fact>
+    Public Sub ControlloVersioneConfrontaLePartiInOrdine()
+        Assert.True(ControlloVersione(2, 0, 9, 2, 1, 0, True))
+        Assert.False(ControlloVersione(2, 0, 0, 1, 5, 0, True))
+        Assert.False(ControlloVersione(2, 1, 0, 2, 1, 0, True))
+        Assert.True(ControlloVersione(2, 1, 0, 2, 0, 9, False))
+    End Sub
+
+    <Fact>
+    Public Sub StatoConValutaEuroPerLEstoniaELaPolonia()
+        Assert.True(StatoConValutaEuro("EE"))
+        Assert.False(StatoConValutaEuro("PL"))
+    End Sub
+
 End Class

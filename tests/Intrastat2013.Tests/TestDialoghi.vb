@@ -1,5 +1,5 @@
 ' The section row dialogs (issue 7), through frmModello's own commands: a row entered, edited,
-' refused; a double-clicked row cancelled.
+' refused; a double-clicked row cancelled; rows the checks must refuse kept in their dialog.
 Public Class TestDialoghi
 
     ' Sets field n of the dialog (txtDaton, cmbDaton or dtpDaton) to Campi(n - 2).
@@ -57,9 +57,11 @@ Public Class TestDialoghi
                                   Errati(Obbligatorio - 2) = "XX" : Compila(f, Errati)
                                   Automa.Premi(f, "Ok")
                               End Sub).Rispondi("OK")
+            ' Cancel at "Salvare prima di uscire?" goes back to the dialog; No then leaves it.
+            a.Quando(Dialogo, Sub(f) Automa.Premi(f, "Annulla")).Rispondi("Cancel")
             a.Quando(Dialogo, Sub(f) Automa.Premi(f, "Annulla")).Rispondi("No")
             Comando("cmdInserisci")
-            Assert.Equal({"Campo '" & NomeCampo & "' obbligatorio.", "Campo '" & NomeCampo & "' inesistente in archivio.", "Salvare prima di uscire?"}, a.Messaggi)
+            Assert.Equal({"Campo '" & NomeCampo & "' obbligatorio.", "Campo '" & NomeCampo & "' inesistente in archivio.", "Salvare prima di uscire?", "Salvare prima di uscire?"}, a.Messaggi)
         End Using
         Assert.Equal(0, Griglia.RowCount)
 
@@ -104,6 +106,34 @@ Public Class TestDialoghi
             a.Rispondi("No")
             M.Close()
         End Using
+    End Sub
+
+    ' The transport mode left at its default "0" for the type above 20 million (statistics only),
+    ' and an empty amount confirmed from the keyboard (an error in the check): the row is refused
+    ' and the dialog stays open.
+    <Theory>
+    <InlineData("C", 1, "frmINTRA1Bis", "|||1|84713000|10|0|1000|E|0|DE|MI", "Mensile solo dati statistici maggiore 20 milioni di euro", "OK", "Campo 'Modo Trasp.' obbligatorio.")>
+    <InlineData("A", 1, "frmINTRA2Bis", "||||1|84713000|10|0|1000|E|0|DE|DE|MI", "Mensile solo dati statistici maggiore 20 milioni di euro", "OK", "Campo 'Modo Trasp.' obbligatorio.")>
+    <InlineData("A", 4, "frmINTRA2Quinquies", "016100|09|123|2|GB|123456789||1200|F1|15/05/13|620100|I - Istantanea|B - Bonifico|DE", "", "Yes", "Errore N.13")>
+    Public Sub RigaNonValidaRestaNelDialogo(ByVal Modello As String, ByVal Tab As Integer, ByVal Dialogo As String, ByVal Valori As String, ByVal Tipo As String, ByVal Risposta As String, ByVal Messaggio As String)
+        NuovoDatabase()
+        Dim M As frmModello = Maschere.frmModello
+        M.CostruisciModello(Modello)
+        M.Show()
+        M.optPeriodo1.Checked = True
+        If Tipo <> "" Then M.cmbTipoCompilazione.Text = Tipo
+        M.tabModello.SelectedIndex = Tab
+        Using a As New Automa
+            a.Quando(Dialogo, Sub(f)
+                                  Compila(f, Valori.Split("|"c))
+                                  Automa.Premi(f, "Ok")
+                              End Sub).Rispondi(Risposta)
+            a.Quando(Dialogo, Sub(f) Automa.Premi(f, "Annulla")).Rispondi("No")
+            M.uiCommandManagerStandard.Commands("cmdInserisci").PerformClick()
+            Assert.StartsWith(Messaggio, a.Messaggi(0))
+        End Using
+        Assert.Equal(0, {Nothing, M.rptcListaBis, M.rptcListaTer, M.rptcListaQuater, M.rptcListaQuinquies}(Tab).RowCount)
+        ChiudiModello(M)
     End Sub
 
 End Class

@@ -91,4 +91,20 @@ Public Class TestRicerca
         Assert.True(T.IsDisposed)
     End Sub
 
+    ' A row of a three-field table brought back by its code: a change to the third field alone is
+    ' saved.
+    <Fact>
+    Public Sub TabelleSalvaIlTerzoCampoCambiato()
+        Dim T As frmTabelle = Maschere.frmTabelle
+        T.RichiamaTabelle("COND_CONS", 3, 3)
+        T.Show()
+        T.txtDato0.Text = "EXW"
+        Assert.Equal("E", T.txtDato2.Text)
+        Digita(T.txtDato2, "X")
+        T.uiCommandManagerStandard.Commands("cmdSalva").PerformClick()
+        Assert.Equal("X", Valore("SELECT CODICEA FROM COND_CONS WHERE CODICE='EXW'"))
+        T.Close()
+        Assert.True(T.IsDisposed)
+    End Sub
+
 End Class
