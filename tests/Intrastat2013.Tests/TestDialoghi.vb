@@ -26,6 +26,21 @@ Public Class TestDialoghi
         Next
     End Sub
 
+    ' frmModello on a new database, built for the model, monthly, on the section's tab.
+    Private Shared Function ApriSezione(ByVal Modello As String, ByVal Tab As Integer) As frmModello
+        NuovoDatabase()
+        Dim M As frmModello = Maschere.frmModello
+        M.CostruisciModello(Modello)
+        M.Show()
+        M.optPeriodo1.Checked = True
+        M.tabModello.SelectedIndex = Tab
+        Return M
+    End Function
+
+    Private Shared Function Sezione(ByVal M As frmModello, ByVal Tab As Integer) As Janus.Windows.GridEX.GridEX
+        Return {Nothing, M.rptcListaBis, M.rptcListaTer, M.rptcListaQuater, M.rptcListaQuinquies}(Tab)
+    End Function
+
     <Theory>
     <InlineData("C", 1, "frmINTRA1Bis", "DE|123456789|1000|1|84713000|10|0|1000|E|3|DE|MI", 4, 1, 2, "Stato")>
     <InlineData("A", 1, "frmINTRA2Bis", "GB|123456789|1000|1200|1|84713000|10|0|1000|E|3|DE|DE|MI", 4, 1, 2, "Stato")>
@@ -36,14 +51,9 @@ Public Class TestDialoghi
     <InlineData("C", 4, "frmINTRA1Quinquies", "016100|09|123|2|DE|123456789|1000|F1|15/05/13|620100|I - Istantanea|B - Bonifico|DE", 8, 1, 2, "Sezione doganale")>
     <InlineData("A", 4, "frmINTRA2Quinquies", "016100|09|123|2|GB|123456789|1000|1200|F1|15/05/13|620100|I - Istantanea|B - Bonifico|DE", 8, 1, 2, "Sezione doganale")>
     Public Sub RigaInseritaModificataERifiutata(ByVal Modello As String, ByVal Tab As Integer, ByVal Dialogo As String, ByVal Valori As String, ByVal Importo As Integer, ByVal Segno As Integer, ByVal Obbligatorio As Integer, ByVal NomeCampo As String)
-        NuovoDatabase()
         Dim Campi() As String = Valori.Split("|"c)
-        Dim M As frmModello = Maschere.frmModello
-        M.CostruisciModello(Modello)
-        M.Show()
-        M.optPeriodo1.Checked = True
-        M.tabModello.SelectedIndex = Tab
-        Dim Griglia As Janus.Windows.GridEX.GridEX = {Nothing, M.rptcListaBis, M.rptcListaTer, M.rptcListaQuater, M.rptcListaQuinquies}(Tab)
+        Dim M As frmModello = ApriSezione(Modello, Tab)
+        Dim Griglia As Janus.Windows.GridEX.GridEX = Sezione(M, Tab)
         Dim Comando = Sub(Chiave As String) M.uiCommandManagerStandard.Commands(Chiave).PerformClick()
 
         ' The required field left empty, then a code not in its table: refused, then no row.
@@ -116,13 +126,8 @@ Public Class TestDialoghi
     <InlineData("A", 1, "frmINTRA2Bis", "||||1|84713000|10|0|1000|E|0|DE|DE|MI", "Mensile solo dati statistici maggiore 20 milioni di euro", "OK", "Campo 'Modo Trasp.' obbligatorio.")>
     <InlineData("A", 4, "frmINTRA2Quinquies", "016100|09|123|2|GB|123456789||1200|F1|15/05/13|620100|I - Istantanea|B - Bonifico|DE", "", "Yes", "Errore N.13")>
     Public Sub RigaNonValidaRestaNelDialogo(ByVal Modello As String, ByVal Tab As Integer, ByVal Dialogo As String, ByVal Valori As String, ByVal Tipo As String, ByVal Risposta As String, ByVal Messaggio As String)
-        NuovoDatabase()
-        Dim M As frmModello = Maschere.frmModello
-        M.CostruisciModello(Modello)
-        M.Show()
-        M.optPeriodo1.Checked = True
+        Dim M As frmModello = ApriSezione(Modello, Tab)
         If Tipo <> "" Then M.cmbTipoCompilazione.Text = Tipo
-        M.tabModello.SelectedIndex = Tab
         Using a As New Automa
             a.Quando(Dialogo, Sub(f)
                                   Compila(f, Valori.Split("|"c))
@@ -132,7 +137,7 @@ Public Class TestDialoghi
             M.uiCommandManagerStandard.Commands("cmdInserisci").PerformClick()
             Assert.StartsWith(Messaggio, a.Messaggi(0))
         End Using
-        Assert.Equal(0, {Nothing, M.rptcListaBis, M.rptcListaTer, M.rptcListaQuater, M.rptcListaQuinquies}(Tab).RowCount)
+        Assert.Equal(0, Sezione(M, Tab).RowCount)
         ChiudiModello(M)
     End Sub
 
