@@ -1,11 +1,9 @@
 using System;
 using Microsoft.VisualBasic;
-using Microsoft.VisualBasic.CompilerServices;
 
 namespace DllModelli2013
 {
-    [StandardModule]
-    internal sealed class basCostanti
+    internal static class basCostanti
     {
         /// <summary>
         /// Set once, when the module's static fields are first initialized, so every print shares
@@ -20,7 +18,7 @@ namespace DllModelli2013
             // Each call replaces Base with a new connection; the previous one is not closed here.
             Base = new ADODB.ConnectionClass();
             Base.ConnectionString = Connessione;
-            Base.Open("", "", "", -1);
+            Base.Open();
         }
 
         public static string FormattaADestra(string SS, short L)
@@ -29,27 +27,21 @@ namespace DllModelli2013
             {
                 if (L > 0)
                 {
-                    bool flag = Strings.Len(SS) != (int)L;
-                    if (flag)
+                    if (Strings.Len(SS) != L)
                     {
-                        // Cannot overflow here: L is positive and Len is non-negative, so L minus
-                        // Len fits in a short. Longer text gives a negative count and is returned
-                        // unchanged, never truncated.
-                        short num = checked((short)((int)L - Strings.Len(SS)));
-                        flag = num > 0;
-                        if (flag)
+                        // Longer text gives a negative count and is returned unchanged, never
+                        // truncated.
+                        if (L - Strings.Len(SS) > 0)
                         {
                             // Example: SS "42", L 5 gives three spaces and "   42".
-                            SS = Strings.Space(checked((int)L - Strings.Len(SS))) + SS;
+                            SS = Strings.Space(L - Strings.Len(SS)) + SS;
                         }
                     }
                 }
             }
-            catch (Exception projectError)
+            catch (Exception)
             {
-                // Any error is recorded and cleared at once, so the caller gets SS unchanged.
-                ProjectData.SetProjectError(projectError);
-                ProjectData.ClearProjectError();
+                // Any error leaves SS unchanged for the caller.
             }
             return SS;
         }
