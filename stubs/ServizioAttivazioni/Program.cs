@@ -1,5 +1,5 @@
 // Stand-in for the activation web service (ServizioAttivazioniIntra2013) that the licence
-// check of 003_RegistrazioneIntrastat2013Serviz asks. It listens on 127.0.0.1 only and always
+// check of RegistrazioneIntrastat2013Serviz asks. It listens on 127.0.0.1 only and always
 // refuses: no installation holds a licence.
 // Usage: mono ServizioAttivazioni.exe [port]   (default 8731, the client's default setting)
 using System;
