@@ -45,7 +45,7 @@ L0:     GestioneERRORE(Me.Text)
     ''' apre nulla.
     ''' </summary>
     Private Sub ApriModello(ByVal Tipo As String)
-        frmRicerca.CortruisciRicerca("Modelli", Tipo)
+        frmRicerca.CostruisciRicerca("Modelli", Tipo)
         frmRicerca.ShowDialog()
 
         If InserisciNuovo = True Then

@@ -113,7 +113,7 @@ Public Class frmINTRA1Quater
 
             Case "cmdHelp2" ' stato
 
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
                 ' An empty RisultatoRicerca means the search was closed without a choice.
                 If RisultatoRicerca <> "" Then
@@ -125,7 +125,7 @@ Public Class frmINTRA1Quater
 
             Case "cmdHelp3" ' codice fornitore
 
-                frmRicerca.CortruisciRicerca("ANA_CLI_FOR", "")
+                frmRicerca.CostruisciRicerca("ANA_CLI_FOR", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -141,7 +141,7 @@ Public Class frmINTRA1Quater
 
             Case "cmdHelp7" ' codice servizio
 
-                frmRicerca.CortruisciRicerca("CODICE_SERVIZIO", "")
+                frmRicerca.CostruisciRicerca("CODICE_SERVIZIO", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -153,7 +153,7 @@ Public Class frmINTRA1Quater
 
             Case "cmdHelp10" ' stato pagamento
 
-                frmRicerca.CortruisciRicerca("PAESI_INTERNAZIONALI", "")
+                frmRicerca.CostruisciRicerca("PAESI_INTERNAZIONALI", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then

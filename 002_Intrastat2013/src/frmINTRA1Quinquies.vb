@@ -143,7 +143,7 @@ Public Class frmINTRA1Quinquies
         Select Case NomeComboBox
             Case "cmdHelp2"
 
-                Call frmRicerca.CortruisciRicerca("SEZIONI_DOGANALI", "")
+                Call frmRicerca.CostruisciRicerca("SEZIONI_DOGANALI", "")
                 frmRicerca.ShowDialog()
                 ' An empty RisultatoRicerca means the lookup was closed without a choice.
                 If RisultatoRicerca <> "" Then
@@ -155,7 +155,7 @@ Public Class frmINTRA1Quinquies
 
             Case "cmdHelp6"
 
-                Call frmRicerca.CortruisciRicerca("STATO", "")
+                Call frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato6.Text = RisultatoRicerca
@@ -166,7 +166,7 @@ Public Class frmINTRA1Quinquies
 
             Case "cmdHelp7"
 
-                Call frmRicerca.CortruisciRicerca("ANA_CLI_FOR", "")
+                Call frmRicerca.CostruisciRicerca("ANA_CLI_FOR", "")
                 frmRicerca.ShowDialog()
                 ' The customer lookup returns two values: the state in RisultatoRicerca and the
                 ' VAT code in RisultatoRicerca1.
@@ -182,7 +182,7 @@ Public Class frmINTRA1Quinquies
 
             Case "cmdHelp11"
 
-                Call frmRicerca.CortruisciRicerca("CODICE_SERVIZIO", "")
+                Call frmRicerca.CostruisciRicerca("CODICE_SERVIZIO", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato11.Text = RisultatoRicerca
@@ -193,7 +193,7 @@ Public Class frmINTRA1Quinquies
 
             Case "cmdHelp14"
 
-                Call frmRicerca.CortruisciRicerca("PAESI_INTERNAZIONALI", "")
+                Call frmRicerca.CostruisciRicerca("PAESI_INTERNAZIONALI", "")
                 frmRicerca.ShowDialog()
                 If RisultatoRicerca <> "" Then
                     txtDato14.Text = RisultatoRicerca

@@ -119,7 +119,7 @@ Public Class frmINTRA1Ter
 
             Case "cmdHelp5"
 
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -133,7 +133,7 @@ Public Class frmINTRA1Ter
             ' RisultatoRicerca1.
             Case "cmdHelp6"
 
-                frmRicerca.CortruisciRicerca("ANA_CLI_FOR", "")
+                frmRicerca.CostruisciRicerca("ANA_CLI_FOR", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -147,7 +147,7 @@ Public Class frmINTRA1Ter
 
             Case "cmdHelp9"
 
-                frmRicerca.CortruisciRicerca("NATURA_TRANS", "")
+                frmRicerca.CostruisciRicerca("NATURA_TRANS", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -159,7 +159,7 @@ Public Class frmINTRA1Ter
 
             Case "cmdHelp10"
 
-                frmRicerca.CortruisciRicerca("NOMENCLATURA_COMBINATA", "")
+                frmRicerca.CostruisciRicerca("NOMENCLATURA_COMBINATA", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then

@@ -152,7 +152,7 @@ Public Class frmINTRA2Bis
         Select Case nomeBottone
             Case Is = "cmdHelp2"
 
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -166,7 +166,7 @@ Public Class frmINTRA2Bis
             ' RisultatoRicerca1.
             Case Is = "cmdHelp3"
 
-                frmRicerca.CortruisciRicerca("ANA_CLI_FOR", "")
+                frmRicerca.CostruisciRicerca("ANA_CLI_FOR", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -180,7 +180,7 @@ Public Class frmINTRA2Bis
 
             Case Is = "cmdHelp6"
 
-                frmRicerca.CortruisciRicerca("NATURA_TRANS", "")
+                frmRicerca.CostruisciRicerca("NATURA_TRANS", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -192,7 +192,7 @@ Public Class frmINTRA2Bis
 
             Case Is = "cmdHelp7"
 
-                frmRicerca.CortruisciRicerca("NOMENCLATURA_COMBINATA", "")
+                frmRicerca.CostruisciRicerca("NOMENCLATURA_COMBINATA", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -204,7 +204,7 @@ Public Class frmINTRA2Bis
 
             Case Is = "cmdHelp11"
 
-                frmRicerca.CortruisciRicerca("COND_CONS", "")
+                frmRicerca.CostruisciRicerca("COND_CONS", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -216,7 +216,7 @@ Public Class frmINTRA2Bis
 
             Case Is = "cmdHelp12"
 
-                frmRicerca.CortruisciRicerca("MODO_TRASP", "")
+                frmRicerca.CostruisciRicerca("MODO_TRASP", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -228,7 +228,7 @@ Public Class frmINTRA2Bis
 
             Case Is = "cmdHelp13"
 
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -240,7 +240,7 @@ Public Class frmINTRA2Bis
 
             Case Is = "cmdHelp14"
 
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -252,7 +252,7 @@ Public Class frmINTRA2Bis
 
             Case Is = "cmdHelp15"
 
-                frmRicerca.CortruisciRicerca("PROVINCE", "")
+                frmRicerca.CostruisciRicerca("PROVINCE", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then

@@ -148,7 +148,7 @@ Public Class frmINTRA2Quater
 
             Case "cmdHelp2"
 
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
 
                 ' An empty RisultatoRicerca means the search closed without a selection.
@@ -165,7 +165,7 @@ Public Class frmINTRA2Quater
 
             Case "cmdHelp3"
 
-                frmRicerca.CortruisciRicerca("ANA_CLI_FOR", "")
+                frmRicerca.CostruisciRicerca("ANA_CLI_FOR", "")
                 frmRicerca.ShowDialog()
 
                 If Not basModulo.RisultatoRicerca = "" Then
@@ -186,7 +186,7 @@ Public Class frmINTRA2Quater
 
             Case "cmdHelp8"
 
-                frmRicerca.CortruisciRicerca("CODICE_SERVIZIO", "")
+                frmRicerca.CostruisciRicerca("CODICE_SERVIZIO", "")
                 frmRicerca.ShowDialog()
 
                 If Not basModulo.RisultatoRicerca = "" Then
@@ -202,7 +202,7 @@ Public Class frmINTRA2Quater
 
             Case "cmdHelp11"
 
-                frmRicerca.CortruisciRicerca("PAESI_INTERNAZIONALI", "")
+                frmRicerca.CostruisciRicerca("PAESI_INTERNAZIONALI", "")
                 frmRicerca.ShowDialog()
 
                 If Not basModulo.RisultatoRicerca = "" Then

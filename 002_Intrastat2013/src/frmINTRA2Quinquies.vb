@@ -125,7 +125,7 @@ Dim Modifica As Boolean = False
         ' lookup. An empty RisultatoRicerca means nothing was chosen.
         Select Case CType(sender, Button).Name
             Case "cmdHelp2"
-                frmRicerca.CortruisciRicerca("SEZIONI_DOGANALI", "")
+                frmRicerca.CostruisciRicerca("SEZIONI_DOGANALI", "")
                 frmRicerca.ShowDialog()
                 If basModulo.RisultatoRicerca <> "" Then
                     txtDato2.Text = basModulo.RisultatoRicerca
@@ -134,7 +134,7 @@ Dim Modifica As Boolean = False
                     txtDato2.Focus()
                 End If
             Case "cmdHelp6"
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
                 If basModulo.RisultatoRicerca <> "" Then
                     txtDato6.Text = basModulo.RisultatoRicerca
@@ -143,7 +143,7 @@ Dim Modifica As Boolean = False
                     txtDato6.Focus()
                 End If
             Case "cmdHelp7"
-                frmRicerca.CortruisciRicerca("ANA_CLI_FOR", "")
+                frmRicerca.CostruisciRicerca("ANA_CLI_FOR", "")
                 frmRicerca.ShowDialog()
                 If basModulo.RisultatoRicerca <> "" Then
                     txtDato6.Text = basModulo.RisultatoRicerca
@@ -156,7 +156,7 @@ Dim Modifica As Boolean = False
                     txtDato7.Focus()
                 End If
             Case "cmdHelp12"
-                frmRicerca.CortruisciRicerca("CODICE_SERVIZIO", "")
+                frmRicerca.CostruisciRicerca("CODICE_SERVIZIO", "")
                 frmRicerca.ShowDialog()
                 If basModulo.RisultatoRicerca <> "" Then
                     txtDato12.Text = basModulo.RisultatoRicerca
@@ -165,7 +165,7 @@ Dim Modifica As Boolean = False
                     txtDato12.Focus()
                 End If
             Case "cmdHelp15"
-                frmRicerca.CortruisciRicerca("PAESI_INTERNAZIONALI", "")
+                frmRicerca.CostruisciRicerca("PAESI_INTERNAZIONALI", "")
                 frmRicerca.ShowDialog()
                 If basModulo.RisultatoRicerca <> "" Then
                     txtDato15.Text = basModulo.RisultatoRicerca

@@ -121,7 +121,7 @@ Public Class frmINTRA2Ter
 
             Case "cmdHelp5"
 
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -135,7 +135,7 @@ Public Class frmINTRA2Ter
             ' RisultatoRicerca1.
             Case "cmdHelp6"
 
-                frmRicerca.CortruisciRicerca("ANA_CLI_FOR", "")
+                frmRicerca.CostruisciRicerca("ANA_CLI_FOR", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -149,7 +149,7 @@ Public Class frmINTRA2Ter
 
             Case "cmdHelp10"
 
-                frmRicerca.CortruisciRicerca("NATURA_TRANS", "")
+                frmRicerca.CostruisciRicerca("NATURA_TRANS", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -161,7 +161,7 @@ Public Class frmINTRA2Ter
 
             Case "cmdHelp11"
 
-                frmRicerca.CortruisciRicerca("NOMENCLATURA_COMBINATA", "")
+                frmRicerca.CostruisciRicerca("NOMENCLATURA_COMBINATA", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then

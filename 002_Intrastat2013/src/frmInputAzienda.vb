@@ -195,7 +195,7 @@ L0:     GestioneERRORE(Me.Text)
     Private Sub cmdCercaDelegato_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCercaDelegato.Click
         On Error GoTo L0
 
-        frmRicerca.CortruisciRicerca("Delegato")
+        frmRicerca.CostruisciRicerca("Delegato")
         frmRicerca.ShowDialog()
 
         If RisultatoRicerca <> "" Then

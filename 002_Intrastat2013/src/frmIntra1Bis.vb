@@ -157,7 +157,7 @@ Public Class frmINTRA1Bis
         Select Case nomeBottone
             Case Is = "cmdHelp2"
 
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -175,7 +175,7 @@ Public Class frmINTRA1Bis
             ' in RisultatoRicerca1. Both fields are filled before the name is looked up.
             Case Is = "cmdHelp3"
 
-                frmRicerca.CortruisciRicerca("ANA_CLI_FOR", "")
+                frmRicerca.CostruisciRicerca("ANA_CLI_FOR", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -193,7 +193,7 @@ Public Class frmINTRA1Bis
 
             Case Is = "cmdHelp5"
 
-                frmRicerca.CortruisciRicerca("NATURA_TRANS", "")
+                frmRicerca.CostruisciRicerca("NATURA_TRANS", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -209,7 +209,7 @@ Public Class frmINTRA1Bis
 
             Case Is = "cmdHelp6"
 
-                frmRicerca.CortruisciRicerca("NOMENCLATURA_COMBINATA", "")
+                frmRicerca.CostruisciRicerca("NOMENCLATURA_COMBINATA", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -225,7 +225,7 @@ Public Class frmINTRA1Bis
 
             Case Is = "cmdHelp10"
 
-                frmRicerca.CortruisciRicerca("COND_CONS", "")
+                frmRicerca.CostruisciRicerca("COND_CONS", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -241,7 +241,7 @@ Public Class frmINTRA1Bis
 
             Case Is = "cmdHelp11"
 
-                frmRicerca.CortruisciRicerca("MODO_TRASP", "")
+                frmRicerca.CostruisciRicerca("MODO_TRASP", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -257,7 +257,7 @@ Public Class frmINTRA1Bis
 
             Case Is = "cmdHelp12"
 
-                frmRicerca.CortruisciRicerca("STATO", "")
+                frmRicerca.CostruisciRicerca("STATO", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then
@@ -273,7 +273,7 @@ Public Class frmINTRA1Bis
 
             Case Is = "cmdHelp13"
 
-                frmRicerca.CortruisciRicerca("PROVINCE", "")
+                frmRicerca.CostruisciRicerca("PROVINCE", "")
                 frmRicerca.ShowDialog()
 
                 If RisultatoRicerca <> "" Then

@@ -3,7 +3,7 @@ Imports System.Data.OleDb
 Imports Janus.Data
 Public Class frmRicerca
     ''' <summary>
-    ''' This holds the table name from the last CortruisciRicerca call. It decides which cells Ok
+    ''' This holds the table name from the last CostruisciRicerca call. It decides which cells Ok
     ''' and double-click copy out.
     ''' </summary>
     Dim TabellaRicerca As String
@@ -11,7 +11,7 @@ Public Class frmRicerca
     Private Sub txtFiltroContatti_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFiltro.TextChanged
         ' Filtering goes through the hidden "fulltext" column with BeginsWith, so typing matches
         ' only the start of that joined string. For a row "AT" / "Austria" the text is "AT
-        ' Austria": typing "AT" keeps it, "Aust" does not. Every branch of CortruisciRicerca adds
+        ' Austria": typing "AT" keeps it, "Aust" does not. Every branch of CostruisciRicerca adds
         ' a column named "fulltext" so this lookup finds it.
         rptcListaCerca.RootTable.FilterCondition = New Janus.Windows.GridEX.GridEXFilterCondition(rptcListaCerca.RootTable.Columns("fulltext"), Janus.Windows.GridEX.ConditionOperator.BeginsWith, txtFiltro.Text)
     End Sub
@@ -21,7 +21,7 @@ Public Class frmRicerca
     ''' name for the selection handlers, which must use the same spellings. An unknown name matches
     ''' no Case, leaving the columns, rows and title as they were.
     ''' </summary>
-    Public Sub CortruisciRicerca(ByVal cTabellaRicerca As String, Optional ByVal cParametro As String = "")
+    Public Sub CostruisciRicerca(ByVal cTabellaRicerca As String, Optional ByVal cParametro As String = "")
         ' aRighe has indexes 0 to 5, the six values the Modelli branch needs.
         Dim rsRicerca As New Recordset, aRighe(5) As String
         Dim lAdp As OleDb.OleDbDataAdapter
@@ -723,7 +723,7 @@ Public Class frmRicerca
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
         ' Cancel clears only RisultatoRicerca. InserisciNuovo keeps the False set by
-        ' CortruisciRicerca.
+        ' CostruisciRicerca.
         RisultatoRicerca = ""
         Close()
         Dispose()

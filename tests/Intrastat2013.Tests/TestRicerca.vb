@@ -17,7 +17,7 @@ Public Class TestRicerca
                                               R.rptcListaCerca.Row = Riga
                                               R.cmdOk.PerformClick()
                                           End Sub)
-            Maschere.frmRicerca.CortruisciRicerca(Tabella)
+            Maschere.frmRicerca.CostruisciRicerca(Tabella)
             Maschere.frmRicerca.ShowDialog()
         End Using
         Righe = Visibili
