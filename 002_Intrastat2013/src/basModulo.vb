@@ -27,21 +27,21 @@ Module basModulo
     Public DatoImportoVecchio As Double
     Public DatoImportoNuovo As Double
     Public ConnessioneVista As String
-    Public Const TipoModedello1 As String = "Nessun controllo"
-    Public Const TipoModedello2 As String = "Trimestrale"
-    Public Const TipoModedello3 As String = "Mensile per opzione"
-    Public Const TipoModedello4 As String = "Mensile minore 20 milioni di euro"
-    Public Const TipoModedello5 As String = "Mensile maggiore 20 milioni di euro"
-    Public Const TipoModedello6 As String = "Mensile solo dati statistici minore 20 milioni di euro"
-    Public Const TipoModedello7 As String = "Mensile solo dati statistici maggiore 20 milioni di euro"
-    Public Const TipoModedello8 As String = "Triangolazioni"
-    Public Const TipoModedello9 As String = ""
-    Public Const TipoModedello10 As String = ""
-    Public Const TipoModedello11 As String = ""
+    Public Const TipoModello1 As String = "Nessun controllo"
+    Public Const TipoModello2 As String = "Trimestrale"
+    Public Const TipoModello3 As String = "Mensile per opzione"
+    Public Const TipoModello4 As String = "Mensile minore 20 milioni di euro"
+    Public Const TipoModello5 As String = "Mensile maggiore 20 milioni di euro"
+    Public Const TipoModello6 As String = "Mensile solo dati statistici minore 20 milioni di euro"
+    Public Const TipoModello7 As String = "Mensile solo dati statistici maggiore 20 milioni di euro"
+    Public Const TipoModello8 As String = "Triangolazioni"
+    Public Const TipoModello9 As String = ""
+    Public Const TipoModello10 As String = ""
+    Public Const TipoModello11 As String = ""
 #End Region
 
 
-    Sub SalvaAnagraficha(ByVal RagioneSociale As String, ByVal Nome As String, ByVal PartitaIVASigla As String, ByVal PartitaIVA As String, ByVal Persona As Boolean, ByVal DelegatoRagioneSociale As String, ByVal DelegatoPartitaIVASigla As String, ByVal DelegatoPartitaIVA As String, ByVal CodiceUA As String, ByVal SezioneDoganale As String, ByVal ProgressivoSede As String)
+    Sub SalvaAnagrafica(ByVal RagioneSociale As String, ByVal Nome As String, ByVal PartitaIVASigla As String, ByVal PartitaIVA As String, ByVal Persona As Boolean, ByVal DelegatoRagioneSociale As String, ByVal DelegatoPartitaIVASigla As String, ByVal DelegatoPartitaIVA As String, ByVal CodiceUA As String, ByVal SezioneDoganale As String, ByVal ProgressivoSede As String)
         On Error GoTo L0
 
         'SALVATAGGIO DELL'ANAGRAFICA DELL'AZIENDA PER IL CONTROLLO DELLA DISTINTA

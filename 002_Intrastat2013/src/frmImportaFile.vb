@@ -258,22 +258,22 @@ Public Class frmImportaFile
                                                     If RsFlussIntestato.EOF Then
                                                         'Salvo anagrafica azienda
                                                         If Not Gestionale Then
-                                                            SalvaAnagraficha("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), "", "", "")
+                                                            SalvaAnagrafica("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), "", "", "")
                                                             ' falEsiste marks that at least one company was
                                                             ' created without a company name. This switches the
                                                             ' closing message to the one explaining how to fill
                                                             ' the name in later.
                                                             falEsiste = True
                                                         Else
-                                                            SalvaAnagraficha("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), RecCEEAnagrafica(1), RecCEEAnagrafica(5), RecCEEAnagrafica(8))
+                                                            SalvaAnagrafica("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), RecCEEAnagrafica(1), RecCEEAnagrafica(5), RecCEEAnagrafica(8))
                                                             falEsiste = True
                                                         End If
                                                     Else
                                                         If Not Gestionale Then
-                                                            SalvaAnagraficha("", "", "IT", strRecord(10), False, RsFlussIntestato.Fields("DelegatoRagioneSociale").value, "IT", strRecord(13), RsFlussIntestato.Fields("CodiceUA").value, RsFlussIntestato.Fields("SezioneDoganale").value, RsFlussIntestato.Fields("ProgressivoSede").value)
+                                                            SalvaAnagrafica("", "", "IT", strRecord(10), False, RsFlussIntestato.Fields("DelegatoRagioneSociale").value, "IT", strRecord(13), RsFlussIntestato.Fields("CodiceUA").value, RsFlussIntestato.Fields("SezioneDoganale").value, RsFlussIntestato.Fields("ProgressivoSede").value)
                                                             falEsiste = True
                                                         Else
-                                                            SalvaAnagraficha("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), RecCEEAnagrafica(1), RecCEEAnagrafica(5), RecCEEAnagrafica(8))
+                                                            SalvaAnagrafica("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), RecCEEAnagrafica(1), RecCEEAnagrafica(5), RecCEEAnagrafica(8))
                                                             falEsiste = True
                                                         End If
                                                     End If
@@ -281,10 +281,10 @@ Public Class frmImportaFile
                                                 Else
                                                     'Salvo anagrafica azienda
                                                     If Not Gestionale Then
-                                                        SalvaAnagraficha("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), "", "", "")
+                                                        SalvaAnagrafica("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), "", "", "")
                                                         falEsiste = True
                                                     Else
-                                                        SalvaAnagraficha("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), RecCEEAnagrafica(1), RecCEEAnagrafica(5), RecCEEAnagrafica(8))
+                                                        SalvaAnagrafica("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), RecCEEAnagrafica(1), RecCEEAnagrafica(5), RecCEEAnagrafica(8))
                                                         falEsiste = True
                                                     End If
                                                 End If

@@ -1,6 +1,6 @@
 ''' <summary>
 ''' Scelta dell'azienda su cui lavorare: un'azienda già presente in Anagrafiche oppure una nuova.
-''' I dati inseriti si salvano con SalvaAnagraficha, che imposta CodAnaAzienda; Avanti apre
+''' I dati inseriti si salvano con SalvaAnagrafica, che imposta CodAnaAzienda; Avanti apre
 ''' frmGestioneModello. È la finestra principale dopo frmStart: chiuderla termina il programma.
 ''' </summary>
 Public Class frmInputAzienda
@@ -125,7 +125,7 @@ L0:     GestioneERRORE(Me.Text)
     End Sub
 
     ''' <summary>
-    ''' Scheda vuota per una nuova azienda: CodAnaAzienda vuoto fa sì che SalvaAnagraficha crei un
+    ''' Scheda vuota per una nuova azienda: CodAnaAzienda vuoto fa sì che SalvaAnagrafica crei un
     ''' nuovo codice.
     ''' </summary>
     Private Sub SvuotaCampi()
@@ -148,7 +148,7 @@ L0:     GestioneERRORE(Me.Text)
     End Sub
 
     ''' <summary>
-    ''' Salva i dati dei campi con SalvaAnagraficha (nuova azienda se CodAnaAzienda è vuoto) e
+    ''' Salva i dati dei campi con SalvaAnagrafica (nuova azienda se CodAnaAzienda è vuoto) e
     ''' aggiorna la lista. Restituisce False se manca la partita IVA.
     ''' </summary>
     Private Function SalvaAzienda() As Boolean
@@ -158,11 +158,11 @@ L0:     GestioneERRORE(Me.Text)
             Return False
         End If
 
-        SalvaAnagraficha(Trim(txtRagioneSociale.Text), Trim(txtNome.Text), Trim(txtPartitaIVASigla.Text), Trim(txtPartitaIVA.Text), chkPersona.Checked, _
+        SalvaAnagrafica(Trim(txtRagioneSociale.Text), Trim(txtNome.Text), Trim(txtPartitaIVASigla.Text), Trim(txtPartitaIVA.Text), chkPersona.Checked, _
                          Trim(txtDelegatoRagioneSociale.Text), Trim(txtDelegatoPartitaIVASigla.Text), Trim(txtDelegatoPartitaIVA.Text), _
                          Trim(txtCodiceUA.Text), Trim(txtSezioneDoganale.Text), Trim(txtProgressivoSede.Text))
 
-        ' SalvaAnagraficha ha assegnato CodAnaAzienda a una nuova azienda: la lista la mostra.
+        ' SalvaAnagrafica ha assegnato CodAnaAzienda a una nuova azienda: la lista la mostra.
         CaricaAziende()
         SelezionaAzienda(CodAnaAzienda)
         Return True

@@ -59,7 +59,7 @@ Partial Class frmModello
     Friend WithEvents Label21 As System.Windows.Forms.Label
     Friend WithEvents lblRighe2 As System.Windows.Forms.Label
     Friend WithEvents Label23 As System.Windows.Forms.Label
-    Friend WithEvents grpQuiquies As Janus.Windows.EditControls.UIGroupBox
+    Friend WithEvents grpQuinquies As Janus.Windows.EditControls.UIGroupBox
     Friend WithEvents grpBis As Janus.Windows.EditControls.UIGroupBox
     Friend WithEvents grpTer As Janus.Windows.EditControls.UIGroupBox
     Friend WithEvents grpQuater As Janus.Windows.EditControls.UIGroupBox

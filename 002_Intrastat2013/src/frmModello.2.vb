@@ -25,8 +25,8 @@ Partial Public Class frmModello
     Dim daQuater As New OleDbDataAdapter
     Dim dsQuater As New DataSet
 
-    Dim daQuiquies As New OleDbDataAdapter
-    Dim dsQuiquies As New DataSet
+    Dim daQuinquies As New OleDbDataAdapter
+    Dim dsQuinquies As New DataSet
 
     Public Sub New()
         InitializeComponent()

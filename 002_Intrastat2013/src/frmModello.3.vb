@@ -29,7 +29,7 @@ Partial Public Class frmModello
             tabModello.TabPages(3).Text = "Mod. INTRA-1 Quater"
             grpQuater.Text = "Sezione 3. Servizi resi registrati nel periodo"
             tabModello.TabPages(4).Text = "Mod. INTRA-1 Quinquies"
-            grpQuiquies.Text = "Sezione 4. Rettifiche ai servizi resi indicati in sezioni 3 di periodi precedenti"
+            grpQuinquies.Text = "Sezione 4. Rettifiche ai servizi resi indicati in sezioni 3 di periodi precedenti"
         Else
             Me.Text = "Modello INTRA-2 Anno 2013"
             ' Uses the same five page indexes as the INTRA-1 branch, so both branches relabel the
@@ -42,7 +42,7 @@ Partial Public Class frmModello
             tabModello.TabPages(3).Text = "Mod. INTRA-2 Quater"
             grpQuater.Text = "Sezione 3. Servizi ricevuti registrati nel periodo" 'Servizi ricevuti registrati nel periodo
             tabModello.TabPages(4).Text = "Mod. INTRA-2 Quinquies"
-            grpQuiquies.Text = "Sezione 4. Rettifiche ai servizi ricevuti indicati in sezioni 3 di periodi precedenti" 'Rettifiche ai servizi ricevuti indicati in sezioni 3 di periodi precedenti
+            grpQuinquies.Text = "Sezione 4. Rettifiche ai servizi ricevuti indicati in sezioni 3 di periodi precedenti" 'Rettifiche ai servizi ricevuti indicati in sezioni 3 di periodi precedenti
         End If
         ' Copies the window title set just above, so this line must stay after both branches or
         ' the group box shows the previous title.

@@ -249,7 +249,7 @@ L1:
         Dim IdModello As Integer = CInt(Val(lblID.Text))
         Dim Sezioni() As String = {"BIS", "TER", "QUATER", "QUINQUIES"}
         Dim Importi() As String = {"C04AMMONTAREEURO", "C08AMMONTAREEURO", "C04AMMONTAREEURO", "C08AMMONTAREEURO"}
-        Dim Dati() As DataSet = {dsBis, dsTer, dsQuater, dsQuiquies}
+        Dim Dati() As DataSet = {dsBis, dsTer, dsQuater, dsQuinquies}
         Dim Griglie() As Janus.Windows.GridEX.GridEX = {rptcListaBis, rptcListaTer, rptcListaQuater, rptcListaQuinquies}
         Dim NomeTabella As String
         Dim Totale As Long

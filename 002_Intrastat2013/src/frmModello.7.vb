@@ -157,8 +157,8 @@ Partial Public Class frmModello
 
                     Case "rptcListaQuinquies"
                         NomeTabella = "M_INTRA_1_QUINQUIES"
-                        mRow = dsQuiquies.Tables(NomeTabella).NewRow
-                        dsQuiquies.Tables(NomeTabella).Rows.Add(mRow)
+                        mRow = dsQuinquies.Tables(NomeTabella).NewRow
+                        dsQuinquies.Tables(NomeTabella).Rows.Add(mRow)
 
                         With mRow
                             .BeginEdit()
@@ -262,8 +262,8 @@ Partial Public Class frmModello
 
                     Case "rptcListaQuinquies"
                         NomeTabella = "M_INTRA_2_QUINQUIES"
-                        mRow = dsQuiquies.Tables(NomeTabella).NewRow
-                        dsQuiquies.Tables(NomeTabella).Rows.Add(mRow)
+                        mRow = dsQuinquies.Tables(NomeTabella).NewRow
+                        dsQuinquies.Tables(NomeTabella).Rows.Add(mRow)
 
                         With mRow
                             .BeginEdit()

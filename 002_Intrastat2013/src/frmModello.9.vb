@@ -336,15 +336,15 @@ Partial Public Class frmModello
             If lblID.Text <> "" Then basModulo.Base.Execute("DELETE * FROM M_INTRA_1_QUINQUIES WHERE ID=" & CLng(lblID.Text) & "")
 
             If rptcListaQuinquies.RowCount > 0 Then
-                pgbTempo.Maximum = dsQuiquies.Tables("M_INTRA_1_QUINQUIES").Rows.Count
+                pgbTempo.Maximum = dsQuinquies.Tables("M_INTRA_1_QUINQUIES").Rows.Count
 
                 pgbTempo.Value = pgbTempo.Minimum
 
                 rec3 = New Recordset
                 rec3.Open("SELECT * FROM M_INTRA_1_QUINQUIES", basModulo.Base, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
 
-                For i = 0 To dsQuiquies.Tables("M_INTRA_1_QUINQUIES").Rows.Count - 1
-                    With dsQuiquies.Tables("M_INTRA_1_QUINQUIES").Rows(i)
+                For i = 0 To dsQuinquies.Tables("M_INTRA_1_QUINQUIES").Rows.Count - 1
+                    With dsQuinquies.Tables("M_INTRA_1_QUINQUIES").Rows(i)
 
                         ' Deleted rows are skipped here as well, for the same reason as in the bis
                         ' section.
@@ -548,14 +548,14 @@ Partial Public Class frmModello
             If lblID.Text <> "" Then basModulo.Base.Execute("DELETE * FROM M_INTRA_2_QUINQUIES WHERE ID=" & CLng(lblID.Text) & "")
 
             If rptcListaQuinquies.RowCount > 0 Then
-                pgbTempo.Maximum = dsQuiquies.Tables("M_INTRA_2_QUINQUIES").Rows.Count
+                pgbTempo.Maximum = dsQuinquies.Tables("M_INTRA_2_QUINQUIES").Rows.Count
                 pgbTempo.Value = pgbTempo.Minimum
 
                 rec6 = New Recordset
                 rec6.Open("SELECT * FROM M_INTRA_2_QUINQUIES", basModulo.Base, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockOptimistic)
 
-                For i = 0 To dsQuiquies.Tables("M_INTRA_2_QUINQUIES").Rows.Count - 1
-                    With dsQuiquies.Tables("M_INTRA_2_QUINQUIES").Rows(i)
+                For i = 0 To dsQuinquies.Tables("M_INTRA_2_QUINQUIES").Rows.Count - 1
+                    With dsQuinquies.Tables("M_INTRA_2_QUINQUIES").Rows(i)
 
                         ' Deleted rows are skipped here as well, for the same reason as in the bis
                         ' sections.

@@ -46,7 +46,7 @@ Public Class TestAvvio
 
     <Fact>
     Public Sub DallaGestioneUnModelloNuovoEUnoEsistente()
-        SalvaAnagraficha("ROSSI SRL", "", "IT", "01234567890", False, "", "", "", "UA01", "016100", "001")
+        SalvaAnagrafica("ROSSI SRL", "", "IT", "01234567890", False, "", "", "", "UA01", "016100", "001")
         Dim M As frmModello = Apri("A", Sub(r) r.cmdNuovo.PerformClick())
         Assert.True(M.Visible)
         Assert.Equal("", M.lblID.Text)

@@ -14,16 +14,16 @@ Public Class TestBasModulo
     End Sub
 
     <Fact>
-    Public Sub SalvaAnagrafichaDaUnCodiceNuovoEAggiornaLaStessaRiga()
-        SalvaAnagraficha("Rossi Srl", "", "IT", "01234567890", False, "", "", "", "UA1", "016100", "001")
+    Public Sub SalvaAnagraficaDaUnCodiceNuovoEAggiornaLaStessaRiga()
+        SalvaAnagrafica("Rossi Srl", "", "IT", "01234567890", False, "", "", "", "UA1", "016100", "001")
         Dim Codice As String = CodAnaAzienda
         Assert.Equal("0", Codice)
-        SalvaAnagraficha("Rossi Spa", "", "IT", "01234567890", False, "", "", "", "UA1", "016100", "001")
+        SalvaAnagrafica("Rossi Spa", "", "IT", "01234567890", False, "", "", "", "UA1", "016100", "001")
         Assert.Equal(Codice, CodAnaAzienda)
         Assert.Equal(1L, CLng(Valore("SELECT COUNT(*) FROM Anagrafiche")))
         Assert.Equal("Rossi Spa", Valore("SELECT RagioneSociale FROM Anagrafiche WHERE CodiceAna='0'"))
         CodAnaAzienda = ""
-        SalvaAnagraficha("Bianchi Snc", "", "IT", "09876543210", False, "", "", "", "", "", "")
+        SalvaAnagrafica("Bianchi Snc", "", "IT", "09876543210", False, "", "", "", "", "", "")
         Assert.Equal("1", CodAnaAzienda)
     End Sub
 

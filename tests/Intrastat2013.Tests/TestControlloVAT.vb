@@ -4,7 +4,7 @@ Public Class TestControlloVAT
 
     Public Sub New()
         NuovoDatabase()
-        SalvaAnagraficha("ROSSI SRL", "", "IT", "01234567890", False, "", "", "", "UA01", "016100", "001")
+        SalvaAnagrafica("ROSSI SRL", "", "IT", "01234567890", False, "", "", "", "UA01", "016100", "001")
     End Sub
 
     ' The button of the dialog on state and VAT code, in the dialog's own modal loop.

@@ -4,7 +4,7 @@ Public Class TestImportazioni
 
     Public Sub New()
         NuovoDatabase()
-        SalvaAnagraficha("ROSSI SRL", "", "IT", "01234567890", False, "", "", "", "UA01", "016100", "001")
+        SalvaAnagrafica("ROSSI SRL", "", "IT", "01234567890", False, "", "", "", "UA01", "016100", "001")
     End Sub
 
     ' Fills Mono's file dialog (a DialogForm) with the path and presses its Open button.

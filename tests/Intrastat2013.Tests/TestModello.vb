@@ -3,7 +3,7 @@ Public Class TestModello
 
     Public Sub New()
         NuovoDatabase()
-        SalvaAnagraficha("ROSSI SRL", "", "IT", "01234567890", False, "", "", "", "UA01", "016100", "001")
+        SalvaAnagrafica("ROSSI SRL", "", "IT", "01234567890", False, "", "", "", "UA01", "016100", "001")
     End Sub
 
     ' A new INTRA-1 model of May, with two BIS rows and one QUATER row, saved.
