@@ -1,31 +1,20 @@
 Imports System.Data.OleDb
-Imports Intrastat2013.Controllo.VAT
-Imports Intrastat2013.ModelliDll
 Imports System.Xml.Schema
-Imports Intrastat2013.DllModelli2013.Generale
-Imports Intrastat2013.DllModelli2013
-Imports ValroDor.Licenze
 
 Partial Public Class frmModello
     Inherits System.Windows.Forms.Form
-
-    'Richiesto da Progettazione Windows Form
 
     Dim TipoModello As String = ""
     Dim CodiceUAModello As String = ""
     Dim ControllaUscita As Boolean = True
     Dim InviaFile As Boolean = False
 
-    Dim daBis As New OleDbDataAdapter
     Dim dsBis As New DataSet
 
-    Dim daTer As New OleDbDataAdapter
     Dim dsTer As New DataSet
 
-    Dim daQuater As New OleDbDataAdapter
     Dim dsQuater As New DataSet
 
-    Dim daQuinquies As New OleDbDataAdapter
     Dim dsQuinquies As New DataSet
 
     Public Sub New()

@@ -43,15 +43,11 @@ Partial Public Class frmModello
                 Me.Enabled = False
                 System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
-                Dim o As New DllModelli2013.clsCreaModelli
-                System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
-
                 Dim PathModelli As String
                 ' The templates folder sits beside the database path. For example,
                 ' C:\Dati\intra.mdb gives C:\Dati\Modelli.
                 PathModelli = Path.GetDirectoryName(CartellaDtb) & "\Modelli"
                 Dim objModello As New DllModelli2013.clsCreaModelli
-                System.Windows.Forms.Cursor.Current = Cursors.WaitCursor
 
                 ' False means the templates could not be loaded from PathModelli, and nothing is
                 ' printed.
@@ -194,18 +190,18 @@ Partial Public Class frmModello
             ' edited data, and only cmdInserisciFT sets InsFT.
             Case "cmdModifica", "cmdInserisciCliFor", "cmdInserisciFT"
                 Dim rpt As Janus.Windows.GridEX.GridEX = rptcListaBis
-                Dim dimenticato As Boolean = False
+                Dim InsCliFor As Boolean = False
                 Dim InsFT As Boolean = False
                 Dim Modifica As Boolean = True
 
                 If e.Command.Key = "cmdInserisciCliFor" Then
                     Modifica = False
-                    dimenticato = True
+                    InsCliFor = True
                 End If
 
                 If e.Command.Key = "cmdInserisciFT" Then
                     Modifica = False
-                    dimenticato = True
+                    InsCliFor = True
                     InsFT = True
                 End If
 
@@ -228,12 +224,12 @@ Partial Public Class frmModello
                         RiempiDati(rpt)
 
                         If Me.TipoModello = "C" Then
-                            frmINTRA1Bis.Rigo(True, dimenticato, InsFT)
+                            frmINTRA1Bis.Rigo(True, InsCliFor, InsFT)
                             ' Cancel leaves the grid unchanged. The insert path has no such check
                             ' and relies on Dato(1) instead.
                             If frmINTRA1Bis.ShowDialog() = DialogResult.Cancel Then Exit Sub
                         Else
-                            frmINTRA2Bis.Rigo(True, dimenticato, InsFT)
+                            frmINTRA2Bis.Rigo(True, InsCliFor, InsFT)
                             If frmINTRA2Bis.ShowDialog() = DialogResult.Cancel Then Exit Sub
                         End If
 
@@ -253,10 +249,10 @@ Partial Public Class frmModello
                         RiempiDati(rpt)
 
                         If Me.TipoModello = "C" Then
-                            frmINTRA1Ter.Rigo(True, dimenticato, InsFT)
+                            frmINTRA1Ter.Rigo(True, InsCliFor, InsFT)
                             If frmINTRA1Ter.ShowDialog() = DialogResult.Cancel Then Exit Sub
                         Else
-                            frmINTRA2Ter.Rigo(True, dimenticato, InsFT)
+                            frmINTRA2Ter.Rigo(True, InsCliFor, InsFT)
                             If frmINTRA2Ter.ShowDialog() = DialogResult.Cancel Then Exit Sub
                         End If
 
@@ -276,10 +272,10 @@ Partial Public Class frmModello
                         RiempiDati(rpt)
 
                         If Me.TipoModello = "C" Then
-                            frmINTRA1Quater.Rigo(True, dimenticato, InsFT)
+                            frmINTRA1Quater.Rigo(True, InsCliFor, InsFT)
                             If frmINTRA1Quater.ShowDialog() = DialogResult.Cancel Then Exit Sub
                         Else
-                            frmINTRA2Quater.Rigo(True, dimenticato, InsFT)
+                            frmINTRA2Quater.Rigo(True, InsCliFor, InsFT)
                             If frmINTRA2Quater.ShowDialog() = DialogResult.Cancel Then Exit Sub
                         End If
 
@@ -299,10 +295,10 @@ Partial Public Class frmModello
                         RiempiDati(rpt)
 
                         If Me.TipoModello = "C" Then
-                            frmINTRA1Quinquies.Rigo(True, dimenticato, InsFT)
+                            frmINTRA1Quinquies.Rigo(True, InsCliFor, InsFT)
                             If frmINTRA1Quinquies.ShowDialog() = DialogResult.Cancel Then Exit Sub
                         Else
-                            frmINTRA2Quinquies.Rigo(True, dimenticato, InsFT)
+                            frmINTRA2Quinquies.Rigo(True, InsCliFor, InsFT)
                             If frmINTRA2Quinquies.ShowDialog() = DialogResult.Cancel Then Exit Sub
                         End If
 

@@ -68,14 +68,14 @@ Partial Public Class frmModello
         Dim mRow As DataRow
         Dim aCol As Integer
         Dim NomeTabella As String
-        Dim gRiga As Integer = 0
+        Dim Progressivo As Integer = 0
 
         NomeTabella = ""
         If Not aModifica Then
             If TipoModello = "C" Then
                 ' Same name-based dispatch as the double-click handler. A grid whose Name matches
                 ' no case adds no row.
-                Select Case CType(Griglia, GridEX).Name
+                Select Case Griglia.Name
                     Case "rptcListaBis"
                         NomeTabella = "M_INTRA_1_BIS"
                         mRow = dsBis.Tables(NomeTabella).NewRow
@@ -184,7 +184,7 @@ Partial Public Class frmModello
                 End Select
 
             Else
-                Select Case CType(Griglia, GridEX).Name
+                Select Case Griglia.Name
                     Case "rptcListaBis"
                         NomeTabella = "M_INTRA_2_BIS"
                         mRow = dsBis.Tables(NomeTabella).NewRow
@@ -295,10 +295,10 @@ Partial Public Class frmModello
             ' APERTURA IN MODIFICA
             Dim grRiga As Janus.Windows.GridEX.GridEXRow = Griglia.SelectedItems(0).GetRow
             ' The progressive in cell 0 must read as an integer, or CInt throws.
-            gRiga = CInt(grRiga.Cells(0).Text)
+            Progressivo = CInt(grRiga.Cells(0).Text)
             grRiga.BeginEdit()
 
-            grRiga.Cells(0).Value = CStr(gRiga)
+            grRiga.Cells(0).Value = CStr(Progressivo)
             ' Grid cell k-1 takes Dato(k), so Dato's order must match the grid's column order.
             ' Cell 0 is skipped, and the progressive is rewritten with its own value, so an edit
             ' never renumbers a row. With 14 columns, Dato(2) to Dato(14) fill cells 1 to 13.
@@ -322,7 +322,7 @@ Partial Public Class frmModello
         ' Assumes a row is selected, because the amount is read from it before deletion.
         Dim r As Janus.Windows.GridEX.GridEXRow = Griglia.SelectedItems(0).GetRow
 
-        Select Case CType(Griglia, GridEX).Name
+        Select Case Griglia.Name
             Case "rptcListaBis"
                 ' Cell 3 holds the euro amount in Bis and Quater, and cell 7 in Ter and Quinquies.
                 ' The new amount is 0, so CalcolaTotali only subtracts the deleted row's amount.
@@ -330,8 +330,6 @@ Partial Public Class frmModello
                 DatoImportoNuovo = 0
 
             Case "rptcListaTer"
-                DatoImportoVecchio = r.Cells(7).Value
-                DatoImportoNuovo = 0
                 ' In the Ter section a "-" sign makes the row count negatively in the total. A row
                 ' of 100 with sign "-" gives an old amount of -100, so deleting it raises the
                 ' total by 100.
@@ -452,9 +450,7 @@ Partial Public Class frmModello
     ''' </summary>
     Public Sub CalcolaTotali(ByVal Griglia As GridEX, ByVal ImportoVecchio As Long, ByVal ImportoNuovo As Long, Optional ByVal DaCancellazioneQuadro As Boolean = False)
 
-        Dim sToolTipoTextCarrello As Double = 0
-
-        Select Case CType(Griglia, GridEX).Name
+        Select Case Griglia.Name
             Case "rptcListaBis"
                 lblBisNR.Text = CStr(Griglia.RowCount)
                 If DaCancellazioneQuadro = True Then
@@ -546,16 +542,15 @@ Partial Public Class frmModello
         End Select
     End Sub
 
-    Private Sub AbilitaControlli(ByVal Frontespizio_1V_2F As Integer, ByVal Righe_1V_2F As Integer)
+    Private Sub AbilitaControlli(ByVal Frontespizio As Janus.Windows.UI.InheritableBoolean, ByVal Righe As Janus.Windows.UI.InheritableBoolean)
 
-        ' The integer is cast straight to Janus InheritableBoolean, so callers must pass a value
-        ' of that enum. All six commands take the same state.
-        uiCommandManagerStandard.Commands("cmdInserisci").Enabled = CType(Righe_1V_2F, Janus.Windows.UI.InheritableBoolean)
-        uiCommandManagerStandard.Commands("cmdModifica").Enabled = CType(Righe_1V_2F, Janus.Windows.UI.InheritableBoolean)
-        uiCommandManagerStandard.Commands("cmdInserisciCliFor").Enabled = CType(Righe_1V_2F, Janus.Windows.UI.InheritableBoolean)
-        uiCommandManagerStandard.Commands("cmdElimina").Enabled = CType(Righe_1V_2F, Janus.Windows.UI.InheritableBoolean)
-        uiCommandManagerStandard.Commands("Controllo Codici IVA").Enabled = CType(Righe_1V_2F, Janus.Windows.UI.InheritableBoolean)
-        uiCommandManagerStandard.Commands("cmdEliminaQuadro").Enabled = CType(Righe_1V_2F, Janus.Windows.UI.InheritableBoolean)
+        ' All six commands take the same state.
+        uiCommandManagerStandard.Commands("cmdInserisci").Enabled = Righe
+        uiCommandManagerStandard.Commands("cmdModifica").Enabled = Righe
+        uiCommandManagerStandard.Commands("cmdInserisciCliFor").Enabled = Righe
+        uiCommandManagerStandard.Commands("cmdElimina").Enabled = Righe
+        uiCommandManagerStandard.Commands("Controllo Codici IVA").Enabled = Righe
+        uiCommandManagerStandard.Commands("cmdEliminaQuadro").Enabled = Righe
 
     End Sub
 

@@ -3,12 +3,12 @@ Partial Public Class frmModello
 
     Private Sub tabModello_SelectedTabChanged(ByVal sender As Object, ByVal e As Janus.Windows.UI.Tab.TabEventArgs) Handles tabModello.SelectedTabChanged
 
-        ' Tab 0 alone calls with 1, 2; every other tab, including 3 and 4, passes the reversed
-        ' pair.
+        ' Tab 0 alone enables the cover and disables the row commands; every other tab, including 3
+        ' and 4, passes the reversed pair.
         If tabModello.SelectedIndex = 0 Then
-            AbilitaControlli(1, 2)
+            AbilitaControlli(Janus.Windows.UI.InheritableBoolean.True, Janus.Windows.UI.InheritableBoolean.False)
         Else
-            AbilitaControlli(2, 1)
+            AbilitaControlli(Janus.Windows.UI.InheritableBoolean.False, Janus.Windows.UI.InheritableBoolean.True)
         End If
 
         ' Both commands are reset on each tab change, so leaving tab 3 or 4 disables them again.

@@ -393,7 +393,6 @@ Partial Public Class frmModello
             ' The grid's row count only decides whether the section is written. The progress range
             ' and the loop both use the DataTable row count.
             If rptcListaBis.RowCount > 0 Then
-                pgbTempo.Maximum = rptcListaBis.RowCount
                 pgbTempo.Maximum = dsBis.Tables("M_INTRA_2_BIS").Rows.Count
                 pgbTempo.Value = pgbTempo.Minimum
 
@@ -596,7 +595,7 @@ Partial Public Class frmModello
                 rec6.Close()
             End If
 
-            '********************************* FINE MODELLO E ********************************
+            '********************************* FINE MODELLO A ********************************
         End If
 
         ' This is reached both after a normal save and after an error, because Resume Next always

@@ -1,6 +1,4 @@
 Imports RegistrazioneIntrastat2013
-Imports DllModelli2013.clsDocumento
-Imports DllModelli2013.clsDocumento.clsDichiarazione
 Imports System.Runtime.InteropServices
 Imports clsControlloVAT2013
 Imports System.Data.OleDb
