@@ -27,7 +27,7 @@ Partial Class frmImportaFile
         Me.LinkLabel1 = New System.Windows.Forms.LinkLabel()
         Me.Label2 = New System.Windows.Forms.Label()
         Me.Label1 = New System.Windows.Forms.Label()
-        Me.txtImportCEE = New Janus.Windows.EditControls.UIButton()
+        Me.cmdImportaCEE = New Janus.Windows.EditControls.UIButton()
         Me.cmdAnnulla = New Janus.Windows.EditControls.UIButton()
         Me.OpenFileDialog = New System.Windows.Forms.OpenFileDialog()
         CType(Me.UiGroupBox1,System.ComponentModel.ISupportInitialize).BeginInit
@@ -74,17 +74,17 @@ Partial Class frmImportaFile
         Me.Label1.TabIndex = 1
         Me.Label1.Text = " - Interscambio (file: scambi.cee)"
         '
-        'txtImportCEE
+        'cmdImportaCEE
         '
-        Me.txtImportCEE.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
-        Me.txtImportCEE.Image = CType(resources.GetObject("txtImportCEE.Image"),System.Drawing.Image)
-        Me.txtImportCEE.Location = New System.Drawing.Point(12, 135)
-        Me.txtImportCEE.Name = "txtImportCEE"
-        Me.txtImportCEE.Size = New System.Drawing.Size(113, 24)
-        Me.txtImportCEE.TabIndex = 8
-        Me.txtImportCEE.Text = "Importa File"
-        Me.txtImportCEE.ToolTipText = "Importa File"
-        Me.txtImportCEE.VisualStyle = Janus.Windows.UI.VisualStyle.Office2007
+        Me.cmdImportaCEE.Font = New System.Drawing.Font("Microsoft Sans Serif", 8.25!, System.Drawing.FontStyle.Regular, System.Drawing.GraphicsUnit.Point, CType(0,Byte))
+        Me.cmdImportaCEE.Image = CType(resources.GetObject("cmdImportaCEE.Image"),System.Drawing.Image)
+        Me.cmdImportaCEE.Location = New System.Drawing.Point(12, 135)
+        Me.cmdImportaCEE.Name = "cmdImportaCEE"
+        Me.cmdImportaCEE.Size = New System.Drawing.Size(113, 24)
+        Me.cmdImportaCEE.TabIndex = 8
+        Me.cmdImportaCEE.Text = "Importa File"
+        Me.cmdImportaCEE.ToolTipText = "Importa File"
+        Me.cmdImportaCEE.VisualStyle = Janus.Windows.UI.VisualStyle.Office2007
         '
         'cmdAnnulla
         '
@@ -105,7 +105,7 @@ Partial Class frmImportaFile
         Me.BackColor = System.Drawing.Color.White
         Me.ClientSize = New System.Drawing.Size(353, 171)
         Me.Controls.Add(Me.cmdAnnulla)
-        Me.Controls.Add(Me.txtImportCEE)
+        Me.Controls.Add(Me.cmdImportaCEE)
         Me.Controls.Add(Me.UiGroupBox1)
         Me.Icon = CType(resources.GetObject("$this.Icon"),System.Drawing.Icon)
         Me.MaximizeBox = false
@@ -120,7 +120,7 @@ Partial Class frmImportaFile
 
 End Sub
     Friend WithEvents UiGroupBox1 As Janus.Windows.EditControls.UIGroupBox
-    Friend WithEvents txtImportCEE As Janus.Windows.EditControls.UIButton
+    Friend WithEvents cmdImportaCEE As Janus.Windows.EditControls.UIButton
     Friend WithEvents cmdAnnulla As Janus.Windows.EditControls.UIButton
     Friend WithEvents OpenFileDialog As System.Windows.Forms.OpenFileDialog
     Friend WithEvents Label1 As System.Windows.Forms.Label

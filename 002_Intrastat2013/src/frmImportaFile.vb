@@ -13,7 +13,7 @@ Imports ADODB.LockTypeEnum
 ''' </summary>
 Public Class frmImportaFile
 
-    Private Sub txtImportCEE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtImportCEE.Click
+    Private Sub cmdImportaCEE_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdImportaCEE.Click
         ImportaCEE()
     End Sub
 #Region "Funzioni Private per la lettura del file"
@@ -25,9 +25,9 @@ Public Class frmImportaFile
         ' Pre-check before importing. Returns True when the file opens and its first line is
         ' blank, an "EURO" record, or exactly 75 characters long. Otherwise it shows a message and
         ' returns False, as it also does when reading throws.
-        Dim falMsg As Boolean = True
+        Dim blnFileValido As Boolean = True
         Dim stringa As String = ""
-        Dim kk As Boolean = True
+        Dim blnPrimaRiga As Boolean = True
 
         Try
             Using sr As New System.IO.StreamReader(NF)
@@ -37,34 +37,33 @@ Public Class frmImportaFile
                     If Not stringa Is Nothing Then
                         If Trim(stringa) <> "" Then
                             If Mid(stringa, 1 , 4) <> "EURO" Then
-                                ' kk is True only on the first pass of the loop, so only the first
+                                ' blnPrimaRiga is True only on the first pass of the loop, so only the first
                                 ' line read is length-checked, and only when it is non-blank and
                                 ' does not start with "EURO". A blank first line skips the check
                                 ' entirely. Later lines are checked again during the import.
-                                If kk Then
+                                If blnPrimaRiga Then
                                     If Len(stringa) <> 75 Then
-                                         falMsg = False
-                                         MsgBox("Il file non ha le specifiche scambi.cee o non è un flusso di tipo Intrastat", MsgBoxStyle.exclamation, "Controllo file scambi,cee")
-                                         Return falMsg
+                                         MsgBox("Il file non ha le specifiche scambi.cee o non è un flusso di tipo Intrastat", MsgBoxStyle.Exclamation, "Controllo file scambi,cee")
+                                         Return False
                                     End If
                                 End If  
                             End If
                         End If
                     End If
-                    kk = False
+                    blnPrimaRiga = False
                 Loop Until stringa Is Nothing
                 'Chiude il Reader
                 sr.Close()
-                Return falMsg
+                Return blnFileValido
             End Using
 
 
         Catch ex As Exception
-            falMsg = False
+            blnFileValido = False
             MsgBox("Errore durante la lettura del file. " &  ex.Message() , MsgBoxStyle.Exclamation, "Controllo file scambi,cee")
         End Try
 
-        Return falMsg
+        Return blnFileValido
     End Function
 #End Region
 
@@ -77,8 +76,8 @@ Public Class frmImportaFile
         ' detail record goes to the table for its type and TIPO, linked to that header through ID.
         Dim NF As String = ""
         Dim IDMax As Long
-        Dim falEsiste As Boolean = False
-        Dim k As Long = 1
+        Dim blnAziendaCreata As Boolean = False
+        Dim lngNRiferimento As Long = 1
 
         ' Emptying FileName first lets the NF = "" check below catch a cancelled dialog, since the
         ' dialog's own result is not read.
@@ -98,7 +97,7 @@ Public Class frmImportaFile
 
                 Dim stringa As String = ""
                 Dim strRecord() As String
-                Dim ii As Boolean
+                Dim blnTrovatiRecord As Boolean
                 Dim kk As Integer
                 Dim Gestionale As Boolean
                 Dim ANNO As String
@@ -107,15 +106,15 @@ Public Class frmImportaFile
                 Dim PERIODICITA As String
                 Dim PERIODO As String
                 Dim RsGController As ADODB.Recordset
-                Dim RsFlussIntestato As ADODB.Recordset
-                Dim strCampiArt() As String
+                Dim RsDelegato As ADODB.Recordset
+                Dim strCampiAnagrafica() As String
                 Dim PersonaCee As Boolean = False
 
                 Try
 
                     Using sr As New System.IO.StreamReader(NF)
                         RsGController = New ADODB.Recordset
-                        RsFlussIntestato = New ADODB.Recordset
+                        RsDelegato = New ADODB.Recordset
                         ReDim RecCEEAnagrafica(8)
                         ReDim strRecord(21)
 
@@ -125,9 +124,9 @@ Public Class frmImportaFile
                         PERIODICITA = ""
                         PERIODO = ""
                         ANNO = ""
-                        ReDim strCampiArt(6)
+                        ReDim strCampiAnagrafica(6)
 
-                        ii = False            'Booleano appoggio se ci sono record
+                        blnTrovatiRecord = False            'Booleano appoggio se ci sono record
                         IDMax = 0
                         Gestionale = False
 
@@ -188,7 +187,7 @@ Public Class frmImportaFile
                                     Next
 
                                     'Scatta un valore booleano
-                                    ii = True
+                                    blnTrovatiRecord = True
 
                                     strRecord(1) = Trim(Mid(stringa, 1, 5))        'Campo 1 
                                     strRecord(2) = Trim(Mid(stringa, 6, 11))       'Campo 2 
@@ -230,7 +229,7 @@ Public Class frmImportaFile
                                             ' that finds nothing does not carry over the previous
                                             ' header's code, names or delegate data.
                                             For kk = 0 To 6
-                                                strCampiArt(kk) = ""
+                                                strCampiAnagrafica(kk) = ""
                                             Next
 
                                             ' Reset for the same reason, so a missing or null
@@ -254,38 +253,38 @@ Public Class frmImportaFile
                                                 ' wrapper line they always come from its positions 1
                                                 ' to 4, 41 to 46 and 67 to 69.
                                                 If strRecord(13) <> "" Then
-                                                    RsFlussIntestato.Open("SELECT * FROM Anagrafiche WHERE DelegatoPartitaIVA='" & Replace(strRecord(13), "'", "''") & "'", Base, adOpenForwardOnly, adLockReadOnly)
-                                                    If RsFlussIntestato.EOF Then
+                                                    RsDelegato.Open("SELECT * FROM Anagrafiche WHERE DelegatoPartitaIVA='" & Replace(strRecord(13), "'", "''") & "'", Base, adOpenForwardOnly, adLockReadOnly)
+                                                    If RsDelegato.EOF Then
                                                         'Salvo anagrafica azienda
                                                         If Not Gestionale Then
                                                             SalvaAnagrafica("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), "", "", "")
-                                                            ' falEsiste marks that at least one company was
+                                                            ' blnAziendaCreata marks that at least one company was
                                                             ' created without a company name. This switches the
                                                             ' closing message to the one explaining how to fill
                                                             ' the name in later.
-                                                            falEsiste = True
+                                                            blnAziendaCreata = True
                                                         Else
                                                             SalvaAnagrafica("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), RecCEEAnagrafica(1), RecCEEAnagrafica(5), RecCEEAnagrafica(8))
-                                                            falEsiste = True
+                                                            blnAziendaCreata = True
                                                         End If
                                                     Else
                                                         If Not Gestionale Then
-                                                            SalvaAnagrafica("", "", "IT", strRecord(10), False, RsFlussIntestato.Fields("DelegatoRagioneSociale").value, "IT", strRecord(13), RsFlussIntestato.Fields("CodiceUA").value, RsFlussIntestato.Fields("SezioneDoganale").value, RsFlussIntestato.Fields("ProgressivoSede").value)
-                                                            falEsiste = True
+                                                            SalvaAnagrafica("", "", "IT", strRecord(10), False, RsDelegato.Fields("DelegatoRagioneSociale").value, "IT", strRecord(13), RsDelegato.Fields("CodiceUA").value, RsDelegato.Fields("SezioneDoganale").value, RsDelegato.Fields("ProgressivoSede").value)
+                                                            blnAziendaCreata = True
                                                         Else
                                                             SalvaAnagrafica("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), RecCEEAnagrafica(1), RecCEEAnagrafica(5), RecCEEAnagrafica(8))
-                                                            falEsiste = True
+                                                            blnAziendaCreata = True
                                                         End If
                                                     End If
-                                                    RsFlussIntestato.Close()
+                                                    RsDelegato.Close()
                                                 Else
                                                     'Salvo anagrafica azienda
                                                     If Not Gestionale Then
                                                         SalvaAnagrafica("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), "", "", "")
-                                                        falEsiste = True
+                                                        blnAziendaCreata = True
                                                     Else
                                                         SalvaAnagrafica("", "", "IT", strRecord(10), False, "", "IT", strRecord(13), RecCEEAnagrafica(1), RecCEEAnagrafica(5), RecCEEAnagrafica(8))
-                                                        falEsiste = True
+                                                        blnAziendaCreata = True
                                                     End If
                                                 End If
 
@@ -299,32 +298,32 @@ Public Class frmImportaFile
                                             'REcupero Ragione Sociale Partita IVA e se persona
                                             RsGController.Open("SELECT * FROM Anagrafiche WHERE PartitaIVA='" & Replace(strRecord(10), "'", "''") & "'", Base, adOpenForwardOnly, adLockReadOnly)
                                             If Not RsGController.EOF Then
-                                                If Not IsDBNull(RsGController.Fields("CodiceAna").value) Then strCampiArt(0) = RsGController.Fields("CodiceAna").value
-                                                If Not IsDBNull(RsGController.Fields("RagioneSociale").value) Then strCampiArt(1) = RsGController.Fields("RagioneSociale").value
-                                                If Not IsDBNull(RsGController.Fields("Nome").value) Then strCampiArt(2) = RsGController.Fields("Nome").value
+                                                If Not IsDBNull(RsGController.Fields("CodiceAna").value) Then strCampiAnagrafica(0) = RsGController.Fields("CodiceAna").value
+                                                If Not IsDBNull(RsGController.Fields("RagioneSociale").value) Then strCampiAnagrafica(1) = RsGController.Fields("RagioneSociale").value
+                                                If Not IsDBNull(RsGController.Fields("Nome").value) Then strCampiAnagrafica(2) = RsGController.Fields("Nome").value
                                                 If Not IsDBNull(RsGController.Fields("Persona").value) Then PersonaCee = RsGController.Fields("Persona").value
-                                                If Not IsDBNull(RsGController.Fields("DelegatoRagioneSociale").value) Then strCampiArt(3) = RsGController.Fields("DelegatoRagioneSociale").value
-                                                If Not IsDBNull(RsGController.Fields("CodiceUA").value) Then strCampiArt(4) = RsGController.Fields("CodiceUA").value
-                                                If Not IsDBNull(RsGController.Fields("SezioneDoganale").value) Then strCampiArt(5) = RsGController.Fields("SezioneDoganale").value
-                                                If Not IsDBNull(RsGController.Fields("ProgressivoSede").value) Then strCampiArt(6) = RsGController.Fields("ProgressivoSede").value
+                                                If Not IsDBNull(RsGController.Fields("DelegatoRagioneSociale").value) Then strCampiAnagrafica(3) = RsGController.Fields("DelegatoRagioneSociale").value
+                                                If Not IsDBNull(RsGController.Fields("CodiceUA").value) Then strCampiAnagrafica(4) = RsGController.Fields("CodiceUA").value
+                                                If Not IsDBNull(RsGController.Fields("SezioneDoganale").value) Then strCampiAnagrafica(5) = RsGController.Fields("SezioneDoganale").value
+                                                If Not IsDBNull(RsGController.Fields("ProgressivoSede").value) Then strCampiAnagrafica(6) = RsGController.Fields("ProgressivoSede").value
                                             End If
                                             RsGController.Close()
 
                                             'Flussi intestato scambi
                                             RsGController.Open("SELECT * FROM M_INTRA_FRONTESPIZIO", Base, adOpenKeyset, adLockOptimistic)
                                             RsGController.AddNew()
-                                            RsGController.Fields("CodiceAna").value = strCampiArt(0)
-                                            RsGController.Fields("RagioneSociale").value = strCampiArt(1)
-                                            RsGController.Fields("Nome").value = strCampiArt(2)
+                                            RsGController.Fields("CodiceAna").value = strCampiAnagrafica(0)
+                                            RsGController.Fields("RagioneSociale").value = strCampiAnagrafica(1)
+                                            RsGController.Fields("Nome").value = strCampiAnagrafica(2)
                                             RsGController.Fields("PartitaIVASigla").value = "IT"
                                             RsGController.Fields("PartitaIVA").value = strRecord(10)
                                             RsGController.Fields("Persona").value = PersonaCee
-                                            RsGController.Fields("DelegatoRagioneSociale").value = strCampiArt(3)
+                                            RsGController.Fields("DelegatoRagioneSociale").value = strCampiAnagrafica(3)
                                             RsGController.Fields("DelegatoPartitaIVASigla").value = "IT"
                                             RsGController.Fields("DelegatoPartitaIVA").value = strRecord(13)
-                                            RsGController.Fields("CodiceUA").value = strCampiArt(4)
-                                            RsGController.Fields("SezioneDoganale").value = strCampiArt(5)
-                                            RsGController.Fields("ProgressivoSede").value = strCampiArt(6)
+                                            RsGController.Fields("CodiceUA").value = strCampiAnagrafica(4)
+                                            RsGController.Fields("SezioneDoganale").value = strCampiAnagrafica(5)
+                                            RsGController.Fields("ProgressivoSede").value = strCampiAnagrafica(6)
 
                                             RsGController.Fields("TIPO").value = strRecord(6)                                         'Tipo Modello Dichiarativo
                                             RsGController.Fields("ANNO").value = strRecord(7)                                         'Anno
@@ -381,8 +380,8 @@ Public Class frmImportaFile
                                                     RsGController.Fields("NFile").value = 1
                                                 End If
                                             Else
-                                                RsGController.Fields("NRIFERIMENTO").value = k
-                                                k = k + 1
+                                                RsGController.Fields("NRIFERIMENTO").value = lngNRiferimento
+                                                lngNRiferimento = lngNRiferimento + 1
                                             End If
 
                                             RsGController.Fields("TipoCompilazione").value = "Nessun controllo"
@@ -436,7 +435,7 @@ Public Class frmImportaFile
 
                                                 RsGController.Fields("ID").value = IDMax
 
-                                                RsGController.Fields("CodiceAna").value = strCampiArt(0)
+                                                RsGController.Fields("CodiceAna").value = strCampiAnagrafica(0)
                                                 RsGController.Fields("ANNO").value = ANNO
                                                 RsGController.Fields("PERIODO").value = PERIODO
 
@@ -503,7 +502,7 @@ Public Class frmImportaFile
 
                                                 RsGController.Fields("ID").value = IDMax
 
-                                                RsGController.Fields("CodiceAna").value = strCampiArt(0)
+                                                RsGController.Fields("CodiceAna").value = strCampiAnagrafica(0)
                                                 RsGController.Fields("ANNO").value = ANNO
                                                 RsGController.Fields("PERIODO").value = PERIODO
 
@@ -584,7 +583,7 @@ Public Class frmImportaFile
 
                                                 RsGController.Fields("ID").value = IDMax
 
-                                                RsGController.Fields("CodiceAna").value = strCampiArt(0)
+                                                RsGController.Fields("CodiceAna").value = strCampiAnagrafica(0)
                                                 RsGController.Fields("ANNO").value = ANNO
                                                 RsGController.Fields("PERIODO").value = PERIODO
 
@@ -643,7 +642,7 @@ Public Class frmImportaFile
 
                                                 RsGController.Fields("ID").value = IDMax
 
-                                                RsGController.Fields("CodiceAna").value = strCampiArt(0)
+                                                RsGController.Fields("CodiceAna").value = strCampiAnagrafica(0)
                                                 RsGController.Fields("ANNO").value = ANNO
                                                 RsGController.Fields("PERIODO").value = PERIODO
 
@@ -708,7 +707,7 @@ Public Class frmImportaFile
 
                                                 RsGController.Fields("ID").value = IDMax
 
-                                                RsGController.Fields("CodiceAna").value = strCampiArt(0)
+                                                RsGController.Fields("CodiceAna").value = strCampiAnagrafica(0)
                                                 RsGController.Fields("ANNO").value = ANNO
                                                 RsGController.Fields("PERIODO").value = PERIODO
 
@@ -778,7 +777,7 @@ Public Class frmImportaFile
 
                                                 RsGController.Fields("ID").value = IDMax
 
-                                                RsGController.Fields("CodiceAna").value = strCampiArt(0)
+                                                RsGController.Fields("CodiceAna").value = strCampiAnagrafica(0)
                                                 RsGController.Fields("ANNO").value = ANNO
                                                 RsGController.Fields("PERIODO").value = PERIODO
 
@@ -857,7 +856,7 @@ Public Class frmImportaFile
 
                                                 RsGController.Fields("ID").value = IDMax
 
-                                                RsGController.Fields("CodiceAna").value = strCampiArt(0)
+                                                RsGController.Fields("CodiceAna").value = strCampiAnagrafica(0)
                                                 RsGController.Fields("ANNO").value = ANNO
                                                 RsGController.Fields("PERIODO").value = PERIODO
 
@@ -938,7 +937,7 @@ Public Class frmImportaFile
 
                                                 RsGController.Fields("ID").value = IDMax
 
-                                                RsGController.Fields("CodiceAna").value = strCampiArt(0)
+                                                RsGController.Fields("CodiceAna").value = strCampiAnagrafica(0)
                                                 RsGController.Fields("ANNO").value = ANNO
                                                 RsGController.Fields("PERIODO").value = PERIODO
 
@@ -1007,10 +1006,10 @@ Public Class frmImportaFile
                         'Chiude il Reader
                         sr.Close()
 
-                        ' ii is set by any non-blank line, so only an empty file or one with only
+                        ' blnTrovatiRecord is set by any non-blank line, so only an empty file or one with only
                         ' blank lines reports that no records were found.
-                        If ii = True Then
-                            If falEsiste Then
+                        If blnTrovatiRecord = True Then
+                            If blnAziendaCreata Then
                                 MsgBox("Importazione file terminata." & Environment.NewLine & Environment.NewLine & _
                                     "N.B. I file di import (scambi.cee, ecc...) NON contengono la ragione sociale dell'azienda, peraltro non richiesta nel file da trasmettere." & Environment.NewLine & _
                                     "Sarà comunque sempre possibile aggiornare il campo ragione sociale per ogni modello, richiamando l'azienda in questione, compilando il campo della ragione sociale e cliccando sul bottone 'Aggiorna dati anagrafici dei modelli importati'.", MsgBoxStyle.Information, Me.Text)

@@ -39,7 +39,7 @@ Public Class TestImportazioni
         Dim A As frmInputAzienda = Maschere.frmInputAzienda
         A.Show()
         Using Risposte As New Automa
-            Risposte.Quando("frmImportaFile", Sub(f) CType(f, frmImportaFile).txtImportCEE.PerformClick()) _
+            Risposte.Quando("frmImportaFile", Sub(f) CType(f, frmImportaFile).cmdImportaCEE.PerformClick()) _
                     .Quando("DialogForm", Sub(f) ScegliFile(f, Percorso)).Rispondi("OK") _
                     .Quando("frmImportaFile", Sub(f) f.Close())
             A.cmdImporta.PerformClick()
