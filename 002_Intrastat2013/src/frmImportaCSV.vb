@@ -212,13 +212,11 @@ Public Class frmImportaCSV
     ' The Templates folder is the working folder. schema.ini and the copy of the file are written
     ' there, and the connection opens it as the text database.
     Dim strPercorsoTemplate As String = Environment.GetFolderPath(Environment.SpecialFolder.Templates) & "\"
-    Dim strPercorsoApplicazione As String = My.Application.Info.DirectoryPath & "\"
 
     Dim cnx As New ADODB.Connection
     Dim rst As New ADODB.Recordset
 
     Dim strNomeFileImportazione As String = ""
-    Dim strStringaConnessione As String
     OpenFileDialogCSV.Title = "Seleziona file CSV"
     OpenFileDialogCSV.InitialDirectory = Environment.GetFolderPath(Environment.SpecialFolder.Personal)
     If OpenFileDialogCSV.ShowDialog() = Windows.Forms.DialogResult.Cancel Then Exit Sub
@@ -250,13 +248,10 @@ Public Class frmImportaCSV
         cnx.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= " & _
                                "DSN=Text Files;DBQ=" & strPercorsoTemplate & ";DefaultDir=" & strPercorsoTemplate & ";"
         cnx.Open()
-        ' Cursor type 1 is a keyset cursor and lock type 1 is read only; the rows are only read,
-        ' never written back.
-        rst.Open("SELECT * FROM intra1bis.csv", cnx, 1, 1)
+        ' The rows are only read, never written back.
+        rst.Open("SELECT * FROM intra1bis.csv", cnx, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockReadOnly)
 
         If rst.EOF = False Then
-          Dim intConta As Integer
-
           ' Moving to the end and back makes the keyset cursor know its full size, so RecordCount
           ' can be used as the progress bar maximum.
           rst.MoveLast()
@@ -368,11 +363,9 @@ Public Class frmImportaCSV
         cnx.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= " & _
                                "DSN=Text Files;DBQ=" & strPercorsoTemplate & ";DefaultDir=" & strPercorsoTemplate & ";"
         cnx.Open()
-        rst.Open("SELECT * FROM intra1ter.csv", cnx, 1, 1)
+        rst.Open("SELECT * FROM intra1ter.csv", cnx, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockReadOnly)
 
         If rst.EOF = False Then
-          Dim intConta As Integer
-
           rst.MoveLast()
           rst.MoveFirst()
 
@@ -467,11 +460,9 @@ Public Class frmImportaCSV
         cnx.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= " & _
                                "DSN=Text Files;DBQ=" & strPercorsoTemplate & ";DefaultDir=" & strPercorsoTemplate & ";"
         cnx.Open()
-        rst.Open("SELECT * FROM intra1quater.csv", cnx, 1, 1)
+        rst.Open("SELECT * FROM intra1quater.csv", cnx, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockReadOnly)
 
         If rst.EOF = False Then
-          Dim intConta As Integer
-
           rst.MoveLast()
           rst.MoveFirst()
 
@@ -594,11 +585,9 @@ Public Class frmImportaCSV
         cnx.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= " & _
                                "DSN=Text Files;DBQ=" & strPercorsoTemplate & ";DefaultDir=" & strPercorsoTemplate & ";"
         cnx.Open()
-        rst.Open("SELECT * FROM intra1quinquies.csv", cnx, 1, 1)
+        rst.Open("SELECT * FROM intra1quinquies.csv", cnx, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockReadOnly)
 
         If rst.EOF = False Then
-          Dim intConta As Integer
-
           rst.MoveLast()
           rst.MoveFirst()
 
@@ -740,11 +729,9 @@ Public Class frmImportaCSV
         cnx.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= " & _
                                "DSN=Text Files;DBQ=" & strPercorsoTemplate & ";DefaultDir=" & strPercorsoTemplate & ";"
         cnx.Open()
-        rst.Open("SELECT * FROM intra2bis.csv", cnx, 1, 1)
+        rst.Open("SELECT * FROM intra2bis.csv", cnx, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockReadOnly)
 
         If rst.EOF = False Then
-          Dim intConta As Integer
-
           rst.MoveLast()
           rst.MoveFirst()
 
@@ -843,11 +830,9 @@ Public Class frmImportaCSV
         cnx.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= " & _
                                "DSN=Text Files;DBQ=" & strPercorsoTemplate & ";DefaultDir=" & strPercorsoTemplate & ";"
         cnx.Open()
-        rst.Open("SELECT * FROM intra2ter.csv", cnx, 1, 1)
+        rst.Open("SELECT * FROM intra2ter.csv", cnx, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockReadOnly)
 
         If rst.EOF = False Then
-          Dim intConta As Integer
-
           rst.MoveLast()
           rst.MoveFirst()
 
@@ -946,11 +931,9 @@ Public Class frmImportaCSV
         cnx.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= " & _
                                "DSN=Text Files;DBQ=" & strPercorsoTemplate & ";DefaultDir=" & strPercorsoTemplate & ";"
         cnx.Open()
-        rst.Open("SELECT * FROM intra2quater.csv", cnx, 1, 1)
+        rst.Open("SELECT * FROM intra2quater.csv", cnx, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockReadOnly)
 
         If rst.EOF = False Then
-          Dim intConta As Integer
-
           rst.MoveLast()
           rst.MoveFirst()
 
@@ -1062,11 +1045,9 @@ Public Class frmImportaCSV
         cnx.ConnectionString = "Provider=MSDASQL.1;Persist Security Info=False;Data Source=Text Files;Mode=ReadWrite;Extend Properties= " & _
                                "DSN=Text Files;DBQ=" & strPercorsoTemplate & ";DefaultDir=" & strPercorsoTemplate & ";"
         cnx.Open()
-        rst.Open("SELECT * FROM intra2quinquies.csv", cnx, 1, 1)
+        rst.Open("SELECT * FROM intra2quinquies.csv", cnx, CursorTypeEnum.adOpenKeyset, LockTypeEnum.adLockReadOnly)
 
         If rst.EOF = False Then
-          Dim intConta As Integer
-
           rst.MoveLast()
           rst.MoveFirst()
 
@@ -1253,9 +1234,7 @@ errImporta:
   ''' VBL("ABC", 5) gives "ABC".
   ''' </summary>
   Private Function VBL(ByVal vblCampo As String, ByVal vblLen As Integer) As String
-    Dim strDatoRitornato As String
-    strDatoRitornato = Strings.Left(vblCampo, vblLen)
-    Return strDatoRitornato
+    Return Strings.Left(vblCampo, vblLen)
   End Function
 
   Private Sub cmdEsci_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdEsci.Click
@@ -1284,7 +1263,7 @@ errImporta:
       optModello7.Enabled = False
       optModello8.Enabled = False
 
-      Select Case frmModello.tabModello.SelectedIndex()
+      Select Case frmModello.tabModello.SelectedIndex
         Case 1
           optModello1.Checked = True
         Case 2
@@ -1307,7 +1286,7 @@ errImporta:
       optModello7.Enabled = True
       optModello8.Enabled = True
 
-      Select Case frmModello.tabModello.SelectedIndex()
+      Select Case frmModello.tabModello.SelectedIndex
         Case 1
           optModello5.Checked = True
         Case 2
