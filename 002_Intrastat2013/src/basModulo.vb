@@ -136,9 +136,9 @@ L0:     GestioneERRORE("SalvaClFor")
         On Error GoTo L0
 
         Dim ris As String
-        Dim codice As Integer
+        Dim Incremento As Integer
         Dim RS As New ADODB.Recordset
-        codice = 1
+        Incremento = 1
 
         ' The first candidate code is the row count as text, so an empty table starts with "0".
         RS.Open("SELECT COUNT(*) FROM Anagrafiche", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
@@ -155,8 +155,8 @@ NuovoControllo:
             RS.Open("SELECT COUNT(*) FROM Anagrafiche", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
             ' Each retry counts the rows again and adds a growing offset: with 3 rows and code "3"
             ' taken, it tries "4", then "5", until a code is free.
-            ris = RS(0).Value + codice
-            codice = codice + 1
+            ris = RS(0).Value + Incremento
+            Incremento = Incremento + 1
             RS.Close()
             GoTo NuovoControllo
         End If
@@ -178,19 +178,18 @@ L0:     GestioneERRORE("CreaCodiceAzienda")
     End Function
     Public Function FormattaNumero(ByVal Stringa As String, ByVal Lung As Integer) As String
         If Trim(Stringa) = "" Then Stringa = "0"
-        Dim Vai As String = ""
+        Dim Maschera As String = ""
         Dim IQ As Integer
         For IQ = 1 To Lung
-            Vai = Vai & "0"
+            Maschera = Maschera & "0"
         Next
         ' The mask holds Lung zeros: 123 with Lung 5 gives 00123; longer numbers are not cut. A
         ' non-numeric string raises an error here.
-        FormattaNumero = Format(CLng(Stringa), Vai)
+        FormattaNumero = Format(CLng(Stringa), Maschera)
 
     End Function
     Public Sub ApriLink(ByVal ILink As String)
         Dim objProc As New Process()
-        Dim PathSystemDir As String = Environment.GetFolderPath(Environment.SpecialFolder.System)
         Try
             objProc.StartInfo.FileName = ILink
             objProc.StartInfo.Arguments = ""
@@ -297,9 +296,9 @@ L0:     GestioneERRORE("CreaCodiceAzienda")
             MsgBox(ex.Message, MsgBoxStyle.Information, "Controllo:")
         End Try
     End Sub
-    Public Sub Aspetta(ByVal Secondi As Long)
+    Public Sub Aspetta(ByVal Millisecondi As Long)
         ' Thread.Sleep counts milliseconds, so a value of 1000 waits one second.
-        System.Threading.Thread.Sleep(Secondi)
+        System.Threading.Thread.Sleep(Millisecondi)
 
     End Sub
     Public Function ControlloVersione(ByVal MajV As Integer, ByVal MinV As Integer, ByVal RevV As Integer, ByVal MajN As Integer, ByVal MinN As Integer, ByVal RevN As Integer, ByVal Minore As Boolean) As Boolean
@@ -585,8 +584,6 @@ Nonvero:
     End Sub
 
     Public Sub GestioneERRORE(ByVal NomeForm As String)
-        Dim ii As Integer
-        ii = Err.Number
         ' Choosing No ends the whole program at once; the caller must call this before Err is
         ' cleared.
         If MsgBox("Errore N." & Err.Number & " Descrizione: " & Err.Description & " Continuare?", MsgBoxStyle.Critical + MsgBoxStyle.YesNo + MsgBoxStyle.DefaultButton1, "Errore: " & Err.Source & " " & NomeForm) = MsgBoxResult.No Then End

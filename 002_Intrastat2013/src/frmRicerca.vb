@@ -8,7 +8,7 @@ Public Class frmRicerca
     ''' </summary>
     Dim TabellaRicerca As String
 
-    Private Sub txtFiltroContatti_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFiltro.TextChanged
+    Private Sub txtFiltro_TextChanged(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles txtFiltro.TextChanged
         ' Filtering goes through the hidden "fulltext" column with BeginsWith, so typing matches
         ' only the start of that joined string. For a row "AT" / "Austria" the text is "AT
         ' Austria": typing "AT" keeps it, "Aust" does not. Every branch of CostruisciRicerca adds
@@ -24,7 +24,6 @@ Public Class frmRicerca
     Public Sub CostruisciRicerca(ByVal cTabellaRicerca As String, Optional ByVal cParametro As String = "")
         ' aRighe has indexes 0 to 5, the six values the Modelli branch needs.
         Dim rsRicerca As New Recordset, aRighe(5) As String
-        Dim lAdp As OleDb.OleDbDataAdapter
         Dim ldtsTabella As DataSet
         TabellaRicerca = cTabellaRicerca
         ' The button and flag are reset on every call, so a previous Modelli search does not leave
@@ -34,7 +33,6 @@ Public Class frmRicerca
 
         Select Case TabellaRicerca
             Case "NOMENCLATURA_COMBINATA"
-                lAdp = New System.Data.OleDb.OleDbDataAdapter()
                 ldtsTabella = New System.Data.DataSet()
 
                 Me.Text = "Tabella Nomenclature combinate"

@@ -149,10 +149,6 @@ Public NotInheritable Class frmStart
 
     End Sub
 
-    Private Sub MainLayoutPanel_Paint(ByVal sender As System.Object, ByVal e As System.Windows.Forms.PaintEventArgs)
-
-    End Sub
-
     Private Sub Timer2_Tick(ByVal sender As Object, ByVal e As System.EventArgs) Handles Timer2.Tick
         ' Every 500 ms opacity drops by 0.05, so when Timer1 fires at 5000 ms the form is about
         ' half transparent (1 - 10 × 0.05 = 0.5).

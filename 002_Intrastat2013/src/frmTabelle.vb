@@ -200,9 +200,8 @@ Public Class frmTabelle
             rptcListaTabella.RootTable.Columns.Add("fulltext")
             rptcListaTabella.RootTable.Columns("fulltext").Visible = False
             rptcListaTabella.ClearItems()
-            ' ADO cursor type 1 is keyset and lock type 1 is read-only, which is enough for
-            ' listing. Salva opens with lock type 3 (optimistic) because it writes.
-            vRs.Open("SELECT * FROM [ANA_CLI_FOR] ORDER BY CODICESTATO, CODICEIVA", Base, 1, 1)
+            ' Read-only is enough for listing. Salva opens with an optimistic lock because it writes.
+            vRs.Open("SELECT * FROM [ANA_CLI_FOR] ORDER BY CODICESTATO, CODICEIVA", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
             '-----------------------------------------------------------------------------------------------------
             Do While vRs.EOF = False
                 If IsDBNull(vRs("CODICESTATO").Value) = False Then
@@ -243,7 +242,7 @@ Public Class frmTabelle
             rptcListaTabella.RootTable.Columns.Add("fulltext")
             rptcListaTabella.RootTable.Columns("fulltext").Visible = False
             rptcListaTabella.ClearItems()
-            vRs.Open("SELECT * FROM [" & Me.Tabella & "] ORDER BY CODICE", Base, 1, 1)
+            vRs.Open("SELECT * FROM [" & Me.Tabella & "] ORDER BY CODICE", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
             '-----------------------------------------------------------------------------------------------------
             Do While vRs.EOF = False
                 '------------------------------------------------------------------------------------
@@ -318,7 +317,7 @@ Errori:
             '   Controlla la tabella Anagrafiche
             '-------------------------------------------------------------------------------------------------------
             If Me.Tabella = "ANA_CLI_FOR" Then
-                vRs.Open("SELECT * FROM [ANA_CLI_FOR] WHERE CODICESTATO='" & Replace(txtDato0.Text, "'", "''") & "' AND CODICEIVA='" & Replace(txtDato2.Text, "'", "''") & "'", Base, 1, 3)
+                vRs.Open("SELECT * FROM [ANA_CLI_FOR] WHERE CODICESTATO='" & Replace(txtDato0.Text, "'", "''") & "' AND CODICEIVA='" & Replace(txtDato2.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 If vRs.EOF Then vRs.AddNew()
                 vRs("CODICESTATO").Value = txtDato0.Text
                 vRs("CODICEIVA").Value = txtDato2.Text
@@ -326,7 +325,7 @@ Errori:
                 vRs.Update()
                 vRs.Close()
             Else
-                vRs.Open("SELECT * FROM [" & Me.Tabella & "] WHERE CODICE='" & Replace(txtDato0.Text, "'", "''") & "'", Base, 1, 3)
+                vRs.Open("SELECT * FROM [" & Me.Tabella & "] WHERE CODICE='" & Replace(txtDato0.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockOptimistic)
                 If vRs.EOF Then vRs.AddNew()
                 vRs("CODICE").Value = txtDato0.Text
                 vRs("DESCRIZIONE").Value = txtDato1.Text
@@ -444,7 +443,7 @@ Errori:
             ' The country and VAT code together form the key, so no lookup runs until both are
             ' filled in.
             If txtDato0.Text <> "" And txtDato2.Text <> "" Then
-                vRs.Open("SELECT * FROM [ANA_CLI_FOR] WHERE CODICESTATO='" & Replace(txtDato0.Text, "'", "''") & "' AND CODICEIVA='" & Replace(txtDato2.Text, "'", "''") & "'", Base, 1, 1)
+                vRs.Open("SELECT * FROM [ANA_CLI_FOR] WHERE CODICESTATO='" & Replace(txtDato0.Text, "'", "''") & "' AND CODICEIVA='" & Replace(txtDato2.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
                 If vRs.EOF = False Then
                     If IsDBNull(vRs("DENOMINAZIONE").Value) = False Then
                         txtDato1.Text = vRs("DENOMINAZIONE").Value
@@ -464,7 +463,7 @@ Errori:
         'Verifico la presenza del codice tabella nel campo Codice tabella
         '---------------------------------------------------
         If CType(sender, System.Windows.Forms.TextBox).Name = "txtDato0" Then
-            vRs.Open("SELECT * FROM [" & Me.Tabella & "] WHERE CODICE='" & Replace(txtDato0.Text, "'", "''") & "'", Base, 1, 1)
+            vRs.Open("SELECT * FROM [" & Me.Tabella & "] WHERE CODICE='" & Replace(txtDato0.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenKeyset, ADODB.LockTypeEnum.adLockReadOnly)
             If vRs.EOF = False Then
                 If IsDBNull(vRs("DESCRIZIONE").Value) = False Then
                     txtDato1.Text = vRs("DESCRIZIONE").Value

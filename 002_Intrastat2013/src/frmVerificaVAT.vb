@@ -19,17 +19,17 @@ Public Class frmVerificaVAT
         End Select
     End Sub
     Private Sub LanciaControlloVAT()
-        Dim cStatoErrato As String
+        Dim cCodiceIVA As String
         Dim cMotivazione As String
         Dim clsControllo As New clsControlloVAT2013.ControlloVat
-        Dim NProgressivoRigaProdotto As Long
+        Dim NProgressivoRiga As Long
         Dim rptcLista As Janus.Windows.GridEX.GridEX
-        Dim cNomeLista As String = ""
+        Dim cStato As String = ""
         Dim StopTentativi As Boolean = False
 
         ' If cLista is not "1" to "4", the Bis list is used.
         rptcLista = frmModello.rptcListaBis
-        cStatoErrato = ""
+        cCodiceIVA = ""
         cMotivazione = ""
 
         ' The form is disabled because DoEvents inside the loop lets events run. Without this,
@@ -58,40 +58,40 @@ Public Class frmVerificaVAT
             UiStatusBar1.Panels(0).ProgressBarMinValue = 0
             UiStatusBar1.Panels(0).ProgressBarValue = 0
             For RecordLista = 0 To rptcLista.RowCount - 1
-                NProgressivoRigaProdotto = 0
-                cNomeLista = ""
-                cStatoErrato = ""
+                NProgressivoRiga = 0
+                cStato = ""
+                cCodiceIVA = ""
                 cMotivazione = ""
                 ' Setting Row moves the selection, and the current row is read back through
                 ' SelectedItems(0). Reading depends on the selection following Row.
                 rptcLista.Row = RecordLista
-                Dim drwProdottoCorrente As Janus.Windows.GridEX.GridEXRow = rptcLista.SelectedItems(0).GetRow
+                Dim drwRigaCorrente As Janus.Windows.GridEX.GridEXRow = rptcLista.SelectedItems(0).GetRow
                 ' The progressive number is always in cell 0, but the two code cells sit at
                 ' different positions in each list.
                 Select Case rptcLista.Name
                     Case "rptcListaBis", "rptcListaQuater"
-                        NProgressivoRigaProdotto = drwProdottoCorrente.Cells(0).Value
-                        cNomeLista = drwProdottoCorrente.Cells(1).Value
-                        cStatoErrato = drwProdottoCorrente.Cells(2).Value
+                        NProgressivoRiga = drwRigaCorrente.Cells(0).Value
+                        cStato = drwRigaCorrente.Cells(1).Value
+                        cCodiceIVA = drwRigaCorrente.Cells(2).Value
                         cMotivazione = ""
                     Case "rptcListaTer"
-                        NProgressivoRigaProdotto = drwProdottoCorrente.Cells(0).Value
-                        cNomeLista = drwProdottoCorrente.Cells(4).Value
-                        cStatoErrato = drwProdottoCorrente.Cells(5).Value
+                        NProgressivoRiga = drwRigaCorrente.Cells(0).Value
+                        cStato = drwRigaCorrente.Cells(4).Value
+                        cCodiceIVA = drwRigaCorrente.Cells(5).Value
                         cMotivazione = ""
                     Case "rptcListaQuinquies"
-                        NProgressivoRigaProdotto = drwProdottoCorrente.Cells(0).Value
-                        cNomeLista = drwProdottoCorrente.Cells(5).Value
-                        cStatoErrato = drwProdottoCorrente.Cells(6).Value
+                        NProgressivoRiga = drwRigaCorrente.Cells(0).Value
+                        cStato = drwRigaCorrente.Cells(5).Value
+                        cCodiceIVA = drwRigaCorrente.Cells(6).Value
                         cMotivazione = ""
                 End Select
 
                 ' 1.  Caso con controllo formale (solo lunghezza ecc..)
-                If ControlloCodiceIVAEuropeo(cNomeLista, cStatoErrato) = False Then
+                If ControlloCodiceIVAEuropeo(cStato, cCodiceIVA) = False Then
                     cMotivazione = "Codice IVA formalmente errato."
                     'Aggiungo un record
                     cPIVAErrate = cPIVAErrate + 1
-                    AggiungiRiga(NProgressivoRigaProdotto, cNomeLista, cStatoErrato, cMotivazione)
+                    AggiungiRiga(NProgressivoRiga, cStato, cCodiceIVA, cMotivazione)
 
                 ElseIf StopTentativi = False Then
 
@@ -99,7 +99,7 @@ Public Class frmVerificaVAT
                     ' StopTentativi stays True for the rest of the loop. Every later row then
                     ' skips the online check and is recorded as unavailable in the Else branch
                     ' below.
-                    If clsControllo.ControlloPartitaIVA(cNomeLista, cStatoErrato) = False Then
+                    If clsControllo.ControlloPartitaIVA(cStato, cCodiceIVA) = False Then
 
                         If Len(clsControllo.RestituisciErrorePIVA) = 0 Then
                             cMotivazione = "Codice IVA errato."
@@ -118,12 +118,12 @@ Public Class frmVerificaVAT
                         End If
                         'Aggiungo un record
                         cPIVAErrate = cPIVAErrate + 1
-                        AggiungiRiga(NProgressivoRigaProdotto, cNomeLista, cStatoErrato, cMotivazione)
+                        AggiungiRiga(NProgressivoRiga, cStato, cCodiceIVA, cMotivazione)
                     End If
                 Else
                     cMotivazione = "Servizio non disponibile, riprovare più tardi"
                     cPIVAErrate = cPIVAErrate + 1
-                    AggiungiRiga(NProgressivoRigaProdotto, cNomeLista, cStatoErrato, cMotivazione)
+                    AggiungiRiga(NProgressivoRiga, cStato, cCodiceIVA, cMotivazione)
                 End If
 
                 UiStatusBar1.Panels(0).ProgressBarValue = UiStatusBar1.Panels(0).ProgressBarValue + 1
@@ -228,18 +228,16 @@ L0:
     End Sub
 
     Private Sub cmdStampa_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdStampa.Click
-        Dim frmPrintPreviewLIQDichiarazione As frmPrintPreview
-
-        Dim PageHeaderLeft As String = Me.grpModello.Text
+        Dim frmStampa As frmPrintPreview
 
         printDocumentCIERR.DocumentName = Me.Text
         printDocumentCIERR.DefaultPageSettings.Landscape = True
-        printDocumentCIERR.PageHeaderCenter = PageHeaderLeft
+        printDocumentCIERR.PageHeaderCenter = Me.grpModello.Text
         printDocumentCIERR.PageFooterCenter = FormatDateTime(Now, DateFormat.ShortDate)
 
-        frmPrintPreviewLIQDichiarazione = New frmPrintPreview
+        frmStampa = New frmPrintPreview
 
-        frmPrintPreviewLIQDichiarazione.Show(printDocumentCIERR, frmModello, Me.Text)
+        frmStampa.Show(printDocumentCIERR, frmModello, Me.Text)
 
         ' The preview is opened with frmModello as owner before this form closes. FormClosed then
         ' disposes this form.
