@@ -108,8 +108,7 @@ Public Class frmINTRA1Quater
     Private Sub cmdHelp_Click(ByVal sender As Object, ByVal e As System.EventArgs) Handles cmdHelp2.Click, cmdHelp3.Click, _
                                                                                            cmdHelp7.Click, cmdHelp10.Click
 
-        Dim Nome As String = CType(sender, Button).Name
-        Select Case Nome
+        Select Case CType(sender, Button).Name
 
             Case "cmdHelp2" ' stato
 
@@ -331,14 +330,13 @@ Errore:
 
         ' Amounts are typed with a comma decimal separator and the minus key is replaced. CDbl in
         ' ControllaDati and Salva parses with the current culture.
-        If CStr(e.KeyChar) = "." Then e.KeyChar = ","c
-        If CStr(e.KeyChar) = "-" Then e.KeyChar = Chr(0)
+        If e.KeyChar = "." Then e.KeyChar = ","c
+        If e.KeyChar = "-" Then e.KeyChar = Chr(0)
 
     End Sub
     Private Sub txtDato_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDato4.LostFocus
 
-        Dim Nome As String = CType(sender, TextBox).Name
-        Select Case Nome
+        Select Case CType(sender, TextBox).Name
 
             Case "txtDato4" ' Ammontare delle operazioni in euro
 
@@ -380,15 +378,15 @@ Errore:
 
         ' cerca eventuale denominazione del cliente
 
-        Dim Rec1 As New ADODB.Recordset
+        Dim Rec As New ADODB.Recordset
 
         If Trim(txtDato2.Text) <> "" And Trim(txtDato3.Text) <> "" Then
 
-            Rec1.Open("SELECT DENOMINAZIONE FROM [ANA_CLI_FOR] WHERE CODICESTATO='" & FmtSQLPar(txtDato2.Text) & "' AND CODICEIVA='" & FmtSQLPar(txtDato3.Text) & "'", Base, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
-            If (Rec1.EOF = False) Then
-                If IsDBNull(Rec1.Fields("DENOMINAZIONE").Value) = False Then txtDenominazione.Text = CStr(Rec1.Fields("DENOMINAZIONE").Value)
+            Rec.Open("SELECT DENOMINAZIONE FROM [ANA_CLI_FOR] WHERE CODICESTATO='" & FmtSQLPar(txtDato2.Text) & "' AND CODICEIVA='" & FmtSQLPar(txtDato3.Text) & "'", Base, ADODB.CursorTypeEnum.adOpenDynamic, ADODB.LockTypeEnum.adLockOptimistic)
+            If (Rec.EOF = False) Then
+                If IsDBNull(Rec.Fields("DENOMINAZIONE").Value) = False Then txtDenominazione.Text = CStr(Rec.Fields("DENOMINAZIONE").Value)
             End If
-            Rec1.Close()
+            Rec.Close()
 
 
             ' controlla il codice iva 

@@ -433,7 +433,7 @@ Partial Class frmINTRA1Quinquies
         'dtpDato10
         '
         Me.dtpDato10.CustomFormat = "dd/MM/yy"
-        Me.dtpDato10.DateFormat = CType(4, Janus.Windows.CalendarCombo.DateFormat)
+        Me.dtpDato10.DateFormat = Janus.Windows.CalendarCombo.DateFormat.Custom
         Me.dtpDato10.DropDownCalendar.VisualStyle = Janus.Windows.CalendarCombo.VisualStyle.Office2007
         Me.dtpDato10.Location = New System.Drawing.Point(254, 241)
         Me.dtpDato10.Name = "dtpDato10"

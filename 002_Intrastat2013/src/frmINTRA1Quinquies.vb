@@ -76,7 +76,7 @@ Public Class frmINTRA1Quinquies
     End Sub
 
     Private Sub cmdCancel_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdCancel.Click
-        Select Case MsgBox("Salvare prima di uscire?", CType(MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, MsgBoxStyle), Me.Text)
+        Select Case MsgBox("Salvare prima di uscire?", MsgBoxStyle.YesNoCancel + MsgBoxStyle.Question, Me.Text)
             Case Microsoft.VisualBasic.MsgBoxResult.No
                 ' Dato(1) marks the row as saved ("1", set in Salva). Clearing it tells the caller
                 ' the row was discarded.
@@ -138,9 +138,7 @@ Public Class frmINTRA1Quinquies
     ''' Dispatch is by control Name, so renaming a button silently disables its lookup.
     ''' </summary>
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp14.Click, cmdHelp2.Click, cmdHelp6.Click, cmdHelp7.Click, cmdHelp11.Click
-        Dim NomeComboBox As String = CType(sender, Button).Name
-
-        Select Case NomeComboBox
+        Select Case CType(sender, Button).Name
             Case "cmdHelp2"
 
                 Call frmRicerca.CostruisciRicerca("SEZIONI_DOGANALI", "")
@@ -272,7 +270,7 @@ Public Class frmINTRA1Quinquies
                 If ControlloCodiceIVAEuropeo(txtDato6.Text, txtDato7.Text) = False Then
                     ' A formally wrong code can still be accepted. DefaultButton2 makes No the
                     ' default, so pressing Enter rejects it.
-                    If MsgBox("Codice IVA formalmente errato. Continuare?", CType((MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2), MsgBoxStyle), "Controllo Partita IVA Europeo") = MsgBoxResult.No Then
+                    If MsgBox("Codice IVA formalmente errato. Continuare?", MsgBoxStyle.YesNo Or MsgBoxStyle.Exclamation Or MsgBoxStyle.Question Or MsgBoxStyle.DefaultButton2, "Controllo Partita IVA Europeo") = MsgBoxResult.No Then
                         txtDato7.Focus()
                         Return False
                     End If
@@ -357,20 +355,18 @@ Errore_Gestione:
     Private Sub txtDato_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDato2.KeyPress, txtDato4.KeyPress, txtDato5.KeyPress, txtDato8.KeyPress
         ' The comma is the decimal separator these fields expect, so a typed point becomes a
         ' comma.
-        If CType(e.KeyChar, String) = "." Then
+        If e.KeyChar = "." Then
             e.KeyChar = ","
         End If
         ' Keeps the minus sign out of these fields.
-        If CType(e.KeyChar, String) = "-" Then
-            e.KeyChar = ""
+        If e.KeyChar = "-" Then
+            e.KeyChar = Chr(0)
         End If
     End Sub
 
     Private Sub txtDato_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDato2.LostFocus, txtDato4.LostFocus, txtDato5.LostFocus, txtDato8.LostFocus
 
-        Dim NomeTxt As String = CType(sender, TextBox).Name
-
-        Select Case NomeTxt
+        Select Case CType(sender, TextBox).Name
 
             ' Of the four fields sharing this handler, only the amount is rounded on leaving.
             Case "txtDato8"

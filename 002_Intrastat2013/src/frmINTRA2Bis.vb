@@ -145,11 +145,7 @@ Public Class frmINTRA2Bis
     ''' </summary>
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp2.Click, cmdHelp3.Click, cmdHelp6.Click, cmdHelp7.Click, cmdHelp11.Click, cmdHelp12.Click, cmdHelp13.Click, cmdHelp14.Click, cmdHelp15.Click
 
-        Dim nomeBottone As String
-
-        nomeBottone = CType(sender, Button).Name
-
-        Select Case nomeBottone
+        Select Case CType(sender, Button).Name
             Case Is = "cmdHelp2"
 
                 frmRicerca.CostruisciRicerca("STATO", "")

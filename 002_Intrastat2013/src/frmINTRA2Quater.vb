@@ -33,7 +33,7 @@ Public Class frmINTRA2Quater
             If CliFor = False Then
 
                 txtDato4.Text = basModulo.Dato(4)
-                If IsNumeric(basModulo.Dato(4)) Then : basModulo.DatoImportoVecchio = basModulo.Dato(4) : End If
+                If IsNumeric(basModulo.Dato(4)) Then basModulo.DatoImportoVecchio = basModulo.Dato(4)
                 txtDato5.Text = basModulo.Dato(5)
                 txtDato6.Text = basModulo.Dato(6)
                 dtpDato7.Value = basModulo.Dato(7)
@@ -121,7 +121,7 @@ Public Class frmINTRA2Quater
         basModulo.Dato(2) = txtDato2.Text
         basModulo.Dato(3) = txtDato3.Text
         basModulo.Dato(4) = txtDato4.Text
-        If IsNumeric(basModulo.Dato(4)) Then : basModulo.DatoImportoNuovo = basModulo.Dato(4) : End If
+        If IsNumeric(basModulo.Dato(4)) Then basModulo.DatoImportoNuovo = basModulo.Dato(4)
         basModulo.Dato(5) = txtDato5.Text
         basModulo.Dato(6) = txtDato6.Text
         ' The date is stored in the same dd/MM/yy pattern as the picker's CustomFormat.
@@ -142,9 +142,7 @@ Public Class frmINTRA2Quater
 
         ' The branch is chosen by control Name, so renaming a button in the designer silently
         ' disables its search.
-        Dim Bot As String = CType(sender, Button).Name
-
-        Select Case Bot
+        Select Case CType(sender, Button).Name
 
             Case "cmdHelp2"
 
@@ -222,7 +220,7 @@ Public Class frmINTRA2Quater
     Private Function ControllaDati() As Boolean
         On Error GoTo vbErrorHandler
 
-        Dim Base2 As New ADODB.Recordset
+        Dim rec As New ADODB.Recordset
         Dim blnOK As Boolean = False
 
         ControllaDati = True
@@ -238,18 +236,17 @@ Public Class frmINTRA2Quater
 
         End If
 
-        ' Quotes are doubled so the code fits inside the SQL literal. The values 0 and 1 are ADO's
-        ' forward-only cursor and read-only lock.
-        Base2.Open("SELECT CODICE FROM STATO WHERE CODICE='" & Replace(txtDato2.Text, "'", "''") & "'", Base, 0, 1)
+        ' Quotes are doubled so the code fits inside the SQL literal.
+        rec.Open("SELECT CODICE FROM STATO WHERE CODICE='" & Replace(txtDato2.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
-        If Base2.EOF = True Then
+        If rec.EOF = True Then
             MsgBox("Campo 'Stato' inesistente in archivio.", MsgBoxStyle.Exclamation, "Controllo")
-            Base2.Close()
+            rec.Close()
             txtDato2.Focus()
             ControllaDati = False
             Exit Function
         Else
-            Base2.Close()
+            rec.Close()
         End If
 
         If Trim(txtDato3.Text) = "" Then
@@ -326,16 +323,16 @@ Public Class frmINTRA2Quater
 
         End If
 
-        Base2.Open("SELECT CODICE FROM CODICE_SERVIZIO WHERE CODICE='" & Replace(txtDato8.Text, "'", "''") & "'", Base, 0, 1)
+        rec.Open("SELECT CODICE FROM CODICE_SERVIZIO WHERE CODICE='" & Replace(txtDato8.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
-        If Base2.EOF = True Then
+        If rec.EOF = True Then
             MsgBox("Campo 'Codice servizio' inesistente in archivio.", MsgBoxStyle.Exclamation, "Controllo")
-            Base2.Close()
+            rec.Close()
             txtDato8.Focus()
             ControllaDati = False
             Exit Function
         Else
-            Base2.Close()
+            rec.Close()
         End If
 
         blnOK = False
@@ -378,16 +375,16 @@ Public Class frmINTRA2Quater
         ' The payment country is optional and is checked against the table only when filled in.
         If Not Trim(txtDato11.Text) = "" Then
 
-            Base2.Open("SELECT CODICE FROM PAESI_INTERNAZIONALI WHERE CODICE='" & Replace(txtDato11.Text, "'", "''") & "'", Base, 0, 1)
+            rec.Open("SELECT CODICE FROM PAESI_INTERNAZIONALI WHERE CODICE='" & Replace(txtDato11.Text, "'", "''") & "'", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
-            If Base2.EOF = True Then
+            If rec.EOF = True Then
                 MsgBox("Campo 'Paese di pagamento' inesistente in archivio.", MsgBoxStyle.Exclamation, "Controllo")
-                Base2.Close()
+                rec.Close()
                 txtDato11.Focus()
                 ControllaDati = False
                 Exit Function
             Else
-                Base2.Close()
+                rec.Close()
             End If
 
         End If
@@ -404,15 +401,15 @@ vbErrorHandler:
 
         ' A typed '.' becomes ',' so amounts use the comma separator. A typed '-' is suppressed,
         ' so the minus sign cannot be keyed in.
-        If CType(e.KeyChar, String) = "." Then
+        If e.KeyChar = "." Then
 
             e.KeyChar = ","
 
         End If
 
-        If CType(e.KeyChar, String) = "-" Then
+        If e.KeyChar = "-" Then
 
-            e.KeyChar = ""
+            e.KeyChar = Chr(0)
 
         End If
 
@@ -420,9 +417,7 @@ vbErrorHandler:
 
     Private Sub txtDato_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDato4.LostFocus, txtDato5.LostFocus
 
-        Dim Bot As String = CType(sender, TextBox).Name
-
-        Select Case Bot
+        Select Case CType(sender, TextBox).Name
 
             Case "txtDato4"
 
@@ -445,26 +440,26 @@ vbErrorHandler:
 
         On Error GoTo vbErrorHandler
 
-        Dim Base2 As New ADODB.Recordset
+        Dim rec As New ADODB.Recordset
 
         If Not Trim(txtDato2.Text) = "" And Not Trim(txtDato3.Text) = "" Then
 
-            Base2.Open("SELECT DENOMINAZIONE FROM [ANA_CLI_FOR] WHERE CODICESTATO='" & FmtSQLPar(txtDato2.Text) _
-                       & "' AND CODICEIVA='" & FmtSQLPar(txtDato3.Text) & "'", Base, 0, 1)
+            rec.Open("SELECT DENOMINAZIONE FROM [ANA_CLI_FOR] WHERE CODICESTATO='" & FmtSQLPar(txtDato2.Text) _
+                       & "' AND CODICEIVA='" & FmtSQLPar(txtDato3.Text) & "'", Base, ADODB.CursorTypeEnum.adOpenForwardOnly, ADODB.LockTypeEnum.adLockReadOnly)
 
-            If Base2.EOF = False Then
+            If rec.EOF = False Then
 
                 ' The name is replaced only when a record with a non-null name is found. Otherwise
                 ' the previous text stays.
-                If Not IsDBNull(Base2.Fields("DENOMINAZIONE").Value) Then
+                If Not IsDBNull(rec.Fields("DENOMINAZIONE").Value) Then
 
-                    txtDenominazione.Text = Base2.Fields("DENOMINAZIONE").Value
+                    txtDenominazione.Text = rec.Fields("DENOMINAZIONE").Value
 
                 End If
 
             End If
 
-            Base2.Close()
+            rec.Close()
 
             If Not basModulo.ControlloCodiceIVAEuropeo(txtDato2.Text, txtDato3.Text) Then
                 MsgBox("Codice IVA formalmente errato.", MsgBoxStyle.Exclamation, "Controllo Partita IVA Europeo")
@@ -525,11 +520,11 @@ vbErrorHandler:
         txtDato5.Enabled = AbilitaCampoImportoInValuta(txtDato2.Text)
     End Sub
 
-    Private Function AbilitaCampoImportoInValuta(ByVal CodiceStatoA As String) As Boolean
+    Private Function AbilitaCampoImportoInValuta(ByVal CodiceStato As String) As Boolean
 
         AbilitaCampoImportoInValuta = False
 
-        Select Case CodiceStatoA
+        Select Case CodiceStato
 
             ' Only these state codes enable the foreign-currency amount. The match is exact and
             ' case-sensitive, and any other code, including an empty one, disables it.

@@ -333,15 +333,15 @@ PROC_ERR:
     End Sub
 
     Private Sub txtDato4_KeyPress(ByVal sender As Object, ByVal e As System.Windows.Forms.KeyPressEventArgs) Handles txtDato4.KeyPress
-        Dim contato As Short
-        contato = Asc(e.KeyChar)
+        Dim KeyAscii As Short
+        KeyAscii = Asc(e.KeyChar)
         ' controllo che l'utente abbia premuto backspace oppure un numero
-        If contato <> 8 AndAlso ((contato < 48) Or (contato > 57)) Then
+        If KeyAscii <> 8 AndAlso ((KeyAscii < 48) Or (KeyAscii > 57)) Then
             ' cancello il valore di Keycode
-            contato = 0
+            KeyAscii = 0
         End If
-        e.KeyChar = Chr(contato)
-        If contato = 0 Then e.Handled = True
+        e.KeyChar = Chr(KeyAscii)
+        If KeyAscii = 0 Then e.Handled = True
     End Sub
 
     Private Sub txtDato_LostFocus(ByVal sender As Object, ByVal e As System.EventArgs) Handles txtDato8.LostFocus, txtDato9.LostFocus
@@ -430,9 +430,9 @@ PROC_ERR:
     ''' The test is case-sensitive. txtDato6 upper-cases its input, so typed codes match. Disabling
     ''' txtDato9 keeps its text, and Salva still stores it.
     ''' </summary>
-    Private Function AbilitaCampoImportoInValuta(ByVal CodiceStatoA As String) As Boolean
+    Private Function AbilitaCampoImportoInValuta(ByVal CodiceStato As String) As Boolean
         AbilitaCampoImportoInValuta = False
-        Select Case CodiceStatoA
+        Select Case CodiceStato
             Case "BG", "CZ", "DK", "EE", "GB", "HU", "HR", "LT", "LV", "PL", "RO", "SE"
                 AbilitaCampoImportoInValuta = True
             Case Else

@@ -150,11 +150,7 @@ Public Class frmINTRA1Bis
     ''' </summary>
     Private Sub cmdHelp_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdHelp2.Click, cmdHelp3.Click, cmdHelp5.Click, cmdHelp6.Click, cmdHelp10.Click, cmdHelp11.Click, cmdHelp12.Click, cmdHelp13.Click
 
-        Dim nomeBottone As String
-
-        nomeBottone = CType(sender, Button).Name
-
-        Select Case nomeBottone
+        Select Case CType(sender, Button).Name
             Case Is = "cmdHelp2"
 
                 frmRicerca.CostruisciRicerca("STATO", "")
@@ -625,11 +621,7 @@ ErrCntrll:
                    txtDato4.LostFocus, txtDato7.LostFocus, txtDato8.LostFocus, _
                    txtDato9.LostFocus, txtDato11.LostFocus
 
-        Dim nomeCampo As String
-
-        nomeCampo = CType(sender, TextBox).Name
-
-        Select Case nomeCampo
+        Select Case CType(sender, TextBox).Name
 
             Case Is = "txtDato4"
                 txtDato4.Text = ArrotondaImporto(txtDato4.Text)
@@ -659,7 +651,7 @@ ErrCntrll:
         If Not Trim(txtDato2.Text) = "" And Not Trim(txtDato3.Text) = "" Then
 
             ' Buyers are keyed by state plus VAT code, and only the first matching record is read.
-            rec.Open("SELECT DENOMINAZIONE FROM [" & "ANA_CLI_FOR" & "] WHERE CODICESTATO='" & FmtSQLPar(txtDato2.Text) & "' AND CODICEIVA='" & FmtSQLPar(txtDato3.Text) & "'", Base, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
+            rec.Open("SELECT DENOMINAZIONE FROM [ANA_CLI_FOR] WHERE CODICESTATO='" & FmtSQLPar(txtDato2.Text) & "' AND CODICEIVA='" & FmtSQLPar(txtDato3.Text) & "'", Base, CursorTypeEnum.adOpenDynamic, LockTypeEnum.adLockOptimistic)
 
             If Not rec.EOF Then
                 ' A missing or null name leaves whatever the user typed in txtDenominazione.

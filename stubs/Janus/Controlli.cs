@@ -78,7 +78,7 @@ namespace Janus.Windows.EditControls
 
 namespace Janus.Windows.CalendarCombo
 {
-    /// <summary>Solo Custom (= 4), che il Designer scrive come CType(4, DateFormat).</summary>
+    /// <summary>Solo Custom (= 4).</summary>
     public enum DateFormat { Custom = 4 }
 
     public enum VisualStyle { Office2003, Office2007 }
