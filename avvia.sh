@@ -6,7 +6,7 @@
 # then runs the program (under Xvfb without a display).
 set -e
 cd "$(dirname "$0")"
-EXE=002_Intrastat2013/src/bin/Release/net48/Intrastat2013.exe
+EXE=Intrastat2013/bin/Release/net48/Intrastat2013.exe
 AGG=stubs/ZallaFenLiveUpdate/bin/Release/net48
 LOG=stubs/ZallaFenLogAccesso/bin/Release/net48
 [ -f "$EXE" ] && [ -f "$AGG/ZallaFenLiveUpdate.exe" ] && [ -f "$LOG/ZallaFenLogAccesso.exe" ] ||
@@ -19,6 +19,6 @@ bash stubs/stampante-pdf.sh >/dev/null
 DATI=/usr/share/ZallaFen/Intrastat2013   # CommonApplicationData\ZallaFen\Intrastat2013 under Mono
 mkdir -p "$DATI/Modelli" "$HOME/Templates"
 [ -f "$DATI/Dati2013.mdb" ] || : > "$DATI/Dati2013.mdb"
-cp 002_Intrastat2013/src/Modelli/* "$DATI/Modelli/"
+cp Intrastat2013/Modelli/* "$DATI/Modelli/"
 export MONO_IOMAP=all LANG=it_IT.UTF-8
 if [ -n "$DISPLAY" ]; then mono "$EXE"; else xvfb-run -a mono "$EXE"; fi
