@@ -1,4 +1,3 @@
-Imports System.Data.OleDb
 Imports System.Xml.Schema
 
 Partial Public Class frmModello
